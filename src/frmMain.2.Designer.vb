@@ -1,0 +1,53 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents gridMain As ITManager.MHGridView
+    Friend WithEvents tsDB As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuSys As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tbStammdaten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPersonal As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHersteller As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGerate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBetriebssysteme As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAbteilungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuStandorte As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLagerorte As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLizenzarten As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuKategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuhelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuRemotes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRemote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCRemote As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsProgress As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents mnuImportADS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLizenz As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOnlineUpdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tslizenz As System.Windows.Forms.ToolStripStatusLabel
+    Friend WithEvents mnuSoftwarekategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuLieferantenkategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuProjektkategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTicketkategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPasswortkategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuDokumentationskategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuZugriffkategorien As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSoftwarerevisionen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSoftwareupdatemitteilungen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tbPreviewButton As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuImportADShardware As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuOrder As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAdd As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DataGridViewTextBoxColumn1 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewTextBoxColumn2 As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents tbExcel As ToolStripButton
+End Class
