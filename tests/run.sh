@@ -1,0 +1,17 @@
+#!/usr/bin/env bash
+# Builds src/, stubs/ and tests/, then runs the tests under Mono with German culture.
+# Uses $DISPLAY when set, else starts its own Xvfb through xvfb-run.
+set -e
+cd "$(dirname "$0")/.."
+dotnet build ITManager.slnx -nologo -v q -clp:ErrorsOnly
+export LANG=de_DE.UTF-8 MONO_IOMAP=all
+packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
+runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
+run=(mono "$runner" tests/ITManager.Tests/bin/Debug/net48/ITManager.Tests.dll -noappdomain -parallel none)
+[ -n "$DISPLAY" ] || run=(xvfb-run -a -s "-screen 0 1280x1024x24" "${run[@]}")
+set +e
+"${run[@]}" | tee /tmp/itmanager-tests.log
+rc=${PIPESTATUS[0]}
+sed -nE 's/.*Total: ([0-9]+), Errors: ([0-9]+), Failed: ([0-9]+), Skipped: ([0-9]+).*/\1 \2 \3 \4/p' /tmp/itmanager-tests.log |
+  awk '{print $1-$2-$3-$4 " passed, " $2+$3 " failed, " $4 " skipped"}'
+exit $rc
