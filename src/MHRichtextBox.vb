@@ -3,7 +3,7 @@ Imports System.ComponentModel
 Public Class MHRichtextBox
     Inherits System.Windows.Forms.UserControl
 
-    Friend WithEvents Rtb1 As System.Windows.Forms.RichTextBox
+    Public WithEvents Rtb1 As System.Windows.Forms.RichTextBox
 
     Public Sub New()
         MyBase.New()

@@ -222,7 +222,7 @@ Public Class frmLogin
                     If .tPass.Text = sPass Then
                         Select Case sArt
                             Case "update"
-                                Dim y As New frmDBUpdate()
+                                Dim y As frmDBUpdate = frmDBUpdate
                                 With y
                                     .ShowDialog()
                                 End With

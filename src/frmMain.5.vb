@@ -14,7 +14,7 @@ Partial Public Class frmMain
 
             ' The memo of the selected record is stored as RTF. An empty value or any read error
             ' clears the preview instead of leaving the previous text.
-            Dim fMemo As String = ModData.RetVal(gridMain.getID, sTable, "fmemo")
+            Dim fMemo As String = get_RetVal(gridMain.getID, sTable, "fmemo")
             If fMemo <> "" Then
                 vorschaufenster.Rtf = fMemo
             Else
@@ -282,8 +282,8 @@ Partial Public Class frmMain
     ''' </summary>
     Public Sub startremote(ByVal iID As Integer)
         Try
-            Dim prmExe As String = ModData.RetVal(iID, tblRemotes, "fExe")
-            Dim prmArg As String = ModData.RetVal(iID, tblRemotes, "fArg")
+            Dim prmExe As String = get_RetVal(iID, tblRemotes, "fExe")
+            Dim prmArg As String = get_RetVal(iID, tblRemotes, "fArg")
             Dim prmComputer As String = ""
             Dim prmIPAdress As String = ""
             Dim prmUser As String = ""
@@ -291,14 +291,14 @@ Partial Public Class frmMain
             IntID = gridMain.getID
             Select Case iModul
                 Case 0 'Anwender nach Computer
-                    prmComputer = ModData.RetVal(IntID, tblHardware, "fnetbiosname")
-                    prmIPAdress = ModData.RetVal(IntID, tblHardware, "fipAdress")
+                    prmComputer = get_RetVal(IntID, tblHardware, "fnetbiosname")
+                    prmIPAdress = get_RetVal(IntID, tblHardware, "fipAdress")
                     ' Replace compares case-sensitively by default, so placeholders in the
                     ' template must be written exactly in lower case.
                     prmArg = Replace(prmArg, "$computer", prmComputer)
                     prmArg = Replace(prmArg, "$ipadress", prmIPAdress)
                 Case 7 'Anwender nach User
-                    prmUser = ModData.RetVal(IntID, tblUsers, "fNtuser")
+                    prmUser = get_RetVal(IntID, tblUsers, "fNtuser")
                     prmArg = Replace(prmArg, "$username", prmUser)
             End Select
             Dim prmFenster As New Process

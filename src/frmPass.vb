@@ -38,6 +38,7 @@ Public Class frmPass
             lngID = save_data(lngID, tblPass, Me.TabControl1, 0, "")
             tsID.Text = "ID: " & lngID
             sUpdate = checkIFSave(Me.TabControl1)
+            frmMain.loadList()
         Catch ex As Exception
             errLog(ex.ToString)
         End Try

@@ -36,7 +36,7 @@ Module modData
                                         ctr.Format = DateTimePickerFormat.Custom
                                         ctr.cleardtp()
                                     Else
-                                        ctr.Text = sDatum
+                                        ctr.Value = CDate(sDatum)
                                     End If
                                 Case "z" 'ADATE
                                     Dim sDatum As String = getDBText(reader(sSpalte))
