@@ -6,8 +6,12 @@ cd "$(dirname "$0")/.."
 dotnet build ITManager.slnx -nologo -v q -clp:ErrorsOnly
 export LANG=de_DE.UTF-8 MONO_IOMAP=all
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
-runner="$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe"
-run=(mono "$runner" tests/ITManager.Tests/bin/Debug/net48/ITManager.Tests.dll -noappdomain -parallel none)
+bin=tests/ITManager.Tests/bin/Debug/net48
+# the runner beside the tests, so that the program's own folder (logs, temp.mh) is the test folder
+cp "$packages/xunit.runner.console/2.9.3/tools/net48/"xunit.* "$bin/"
+# a home of their own for the registry settings that the program keeps
+export HOME=$(mktemp -d)
+run=(mono "$bin/xunit.console.exe" "$bin/ITManager.Tests.dll" -noappdomain -parallel none)
 [ -n "$DISPLAY" ] || run=(xvfb-run -a -s "-screen 0 1280x1024x24" "${run[@]}")
 set +e
 "${run[@]}" | tee /tmp/itmanager-tests.log

@@ -1,14 +1,15 @@
 ''' <summary>
 ''' Answers the modal dialogs (message boxes, the program's own dialogs) that a step opens, so
-''' that no test waits on one: a timer on the UI thread closes each new modal form with the next
-''' answer and records its text.
+''' that no test waits on one: a timer on the UI thread hands each new modal form to the first
+''' answer that fits its type, or closes it, and records its text.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
 
-    Private ReadOnly answers As New Queue(Of Func(Of Form, Boolean))
+    Private ReadOnly answers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
     Private ReadOnly known As New HashSet(Of Form)
     Private WithEvents timer As New Timer With {.Interval = 50}
+    Private failure As Exception
     Public ReadOnly Texts As New List(Of String)
 
     Public Sub New()
@@ -18,29 +19,15 @@ Public Class Dialogs
         timer.Start()
     End Sub
 
-    ''' <summary>Clicks the button with this text (for example "Yes", "No", "OK").</summary>
+    ''' <summary>Clicks the button with this text (for example "Yes", "No") in the next message box.</summary>
     Public Function Click(ByVal button As String) As Dialogs
-        answers.Enqueue(Function(f) PressButton(f, button))
-        Return Me
+        Return Handle(Of Form)(Sub(f) AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
     End Function
 
-    ''' <summary>Lets the test act on the dialog; the action closes it or leaves it open.</summary>
-    Public Function Handle(ByVal action As Action(Of Form)) As Dialogs
-        answers.Enqueue(Function(f)
-                            action(f)
-                            Return True
-                        End Function)
+    ''' <summary>Acts on the next dialog of type T (Form: the next message box).</summary>
+    Public Function Handle(Of T As Form)(ByVal action As Action(Of T)) As Dialogs
+        answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
         Return Me
-    End Function
-
-    Private Shared Function PressButton(ByVal f As Form, ByVal text As String) As Boolean
-        For Each b As Button In AllControls(f).OfType(Of Button)()
-            If b.Text.Replace("&", "") = text Then
-                b.PerformClick()
-                Return True
-            End If
-        Next
-        Return False
     End Function
 
     Public Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
@@ -57,12 +44,27 @@ Public Class Dialogs
             If known.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
             known.Add(f)
             Texts.Add(f.Text & ": " & String.Join(" ", AllControls(f).Where(Function(c) TypeOf c IsNot Button).Select(Function(c) c.Text)) & MessageText(f))
-            If answers.Count > 0 Then
-                answers.Dequeue()(f)
-            Else
-                f.Close()
+            Dim i As Integer = answers.FindIndex(Function(a) If(a.Key Is GetType(Form), f.GetType.Name = "MessageBoxForm", a.Key.IsInstanceOfType(f)))
+            Dim answer As Action(Of Form) = AddressOf CloseForm
+            If i >= 0 Then
+                answer = answers(i).Value
+                answers.RemoveAt(i)
             End If
+            ' posted, so that this tick ends and the timer goes on serving dialogs the answer opens
+            Dim dialog As Form = f
+            f.BeginInvoke(Sub()
+                              Try
+                                  answer(dialog)
+                              Catch ex As Exception
+                                  If failure Is Nothing Then failure = ex
+                                  dialog.Close()
+                              End Try
+                          End Sub)
         Next
+    End Sub
+
+    Private Shared Sub CloseForm(ByVal f As Form)
+        f.Close()
     End Sub
 
     ' Mono's message box paints its text instead of holding it in a control.
@@ -75,6 +77,7 @@ Public Class Dialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
         timer.Dispose()
+        If failure IsNot Nothing Then Throw New Exception("Dialog: " & failure.Message, failure)
     End Sub
 
 End Class

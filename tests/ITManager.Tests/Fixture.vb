@@ -1,0 +1,86 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs test steps on one UI thread with its own message loop, and gives each test a fresh copy of
+''' the template database with its own document folder.
+''' </summary>
+Public Module Fixture
+    Private host As Form
+    Private ReadOnly ready As New ManualResetEvent(False)
+
+    Public Sub Ui(ByVal action As Action)
+        If host Is Nothing Then
+            Dim t As New Thread(Sub()
+                                    host = New Form
+                                    Dim h As IntPtr = host.Handle
+                                    ready.Set()
+                                    Application.Run()
+                                End Sub)
+            t.IsBackground = True
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            ready.WaitOne()
+        End If
+        Dim failure As Exception = Nothing
+        host.Invoke(Sub()
+                        Try
+                            action()
+                        Catch ex As Exception
+                            failure = ex
+                        End Try
+                    End Sub)
+        If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
+    End Sub
+
+    ''' <summary>A copy of the template beside an empty document folder; the program uses both.</summary>
+    Public Function NewDatabase() As String
+        Dim dir As String = Path.Combine(Path.GetTempPath, "itm-" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(dir)
+        Dim file As String = Path.Combine(dir, "test.mh")
+        IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mhitmanager.mh"), file)
+        modSys.sDatabase = file
+        modSys.mhs.DocPath = Path.Combine(dir, "docs")
+        ' the database is as new as the program (under the test runner the entry assembly,
+        ' whose version My.Application.Info reports, is the runner)
+        modSys.mhs.saveData2DB("Database", Global.ITManager.My.MyProject.Application.Info.Version.ToString)
+        Return file
+    End Function
+
+    ''' <summary>Lets pending messages (Shown, timers, refreshes) run.</summary>
+    Public Sub Pump(Optional ByVal ms As Integer = 200)
+        Dim until As Date = Now.AddMilliseconds(ms)
+        Do
+            Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While Now < until
+    End Sub
+
+    ''' <summary>
+    ''' Starts the main window as the program does (frmMain shows frmLogin first) on the given
+    ''' database file, logging in with the password; a locked database is activated as a demo on
+    ''' the way, through frmLicence as a user does it.
+    ''' </summary>
+    Public Function StartMain(ByVal database As String, Optional ByVal password As String = "") As frmMain
+        Global.ITManager.My.MyProject.Forms.frmMain = Nothing
+        modSys.saveRegKey("sqldefaultdatabase", database)
+        Dim main As frmMain = Global.ITManager.My.MyProject.Forms.frmMain
+        Using d As New Dialogs
+            d.Handle(Of frmLogin)(Sub(login)
+                         login.tPass.Text = password
+                         login.cOK.PerformClick()
+                         If Not loginState Then login.cOK.PerformClick()
+                     End Sub)
+            d.Handle(Of frmLicence)(Sub(licence)
+                         licence.rb2.Checked = True
+                         licence.cmdOK.PerformClick()
+                     End Sub)
+            main.Show()
+            Pump()
+        End Using
+        Return main
+    End Function
+
+    Public Sub CloseMain()
+        Global.ITManager.My.MyProject.Forms.frmMain = Nothing
+    End Sub
+End Module

@@ -1,0 +1,20 @@
+Public Class StartTests
+
+    ' Job: start and log in. A new database from the template is locked; the demo activation
+    ' lets the login in and the main window opens on the last module.
+    <Fact>
+    Public Sub MainWindowOpensAfterLoginOnTheLastModule()
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               modSys.saveRegKey("lastModul", "4")
+               Dim main As frmMain = StartMain(db)
+               Assert.True(loginState)
+               Assert.True(main.Visible)
+               Assert.Equal("DEMO", Decrypt(getStammInfo("Company")))
+               Assert.Equal("Ticket Verwaltung", main.lTitel.Text)
+               Assert.NotNull(main.gridMain.DataSource)
+               CloseMain()
+           End Sub)
+    End Sub
+
+End Class
