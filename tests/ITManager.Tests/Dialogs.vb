@@ -1,12 +1,12 @@
 ''' <summary>
 ''' Answers the modal dialogs (message boxes, the program's own dialogs) that a step opens, so
 ''' that no test waits on one: a timer on the UI thread hands each new modal form to the first
-''' answer that fits its type, or closes it, and records its text.
+''' answer that fits it, or closes it, and records its text.
 ''' </summary>
 Public Class Dialogs
     Implements IDisposable
 
-    Private ReadOnly answers As New List(Of KeyValuePair(Of Type, Action(Of Form)))
+    Private ReadOnly answers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly known As New HashSet(Of Form)
     Private WithEvents timer As New Timer With {.Interval = 50}
     Private failure As Exception
@@ -21,14 +21,24 @@ Public Class Dialogs
 
     ''' <summary>Clicks the button with this text (for example "Yes", "No") in the next message box.</summary>
     Public Function Click(ByVal button As String) As Dialogs
-        Return Handle(Of Form)(Sub(f) AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = button).PerformClick())
+        Return Handle("MessageBoxForm", Sub(f) PressButton(f, button))
     End Function
 
-    ''' <summary>Acts on the next dialog of type T (Form: the next message box).</summary>
+    ''' <summary>Acts on the next dialog of type T.</summary>
     Public Function Handle(Of T As Form)(ByVal action As Action(Of T)) As Dialogs
-        answers.Add(New KeyValuePair(Of Type, Action(Of Form))(GetType(T), Sub(f) action(DirectCast(f, T))))
+        answers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) TypeOf f Is T, Sub(f) action(DirectCast(f, T))))
         Return Me
     End Function
+
+    ''' <summary>Acts on the next dialog whose class has this name (Mono's own dialogs).</summary>
+    Public Function Handle(ByVal typeName As String, ByVal action As Action(Of Form)) As Dialogs
+        answers.Add(New KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form))(Function(f) f.GetType.Name = typeName, action))
+        Return Me
+    End Function
+
+    Public Shared Sub PressButton(ByVal f As Form, ByVal text As String)
+        AllControls(f).OfType(Of Button)().First(Function(b) b.Text.Replace("&", "") = text).PerformClick()
+    End Sub
 
     Public Shared Function AllControls(ByVal c As Control) As IEnumerable(Of Control)
         Dim list As New List(Of Control)
@@ -44,7 +54,7 @@ Public Class Dialogs
             If known.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
             known.Add(f)
             Texts.Add(f.Text & ": " & String.Join(" ", AllControls(f).Where(Function(c) TypeOf c IsNot Button).Select(Function(c) c.Text)) & MessageText(f))
-            Dim i As Integer = answers.FindIndex(Function(a) If(a.Key Is GetType(Form), f.GetType.Name = "MessageBoxForm", a.Key.IsInstanceOfType(f)))
+            Dim i As Integer = answers.FindIndex(Function(a) a.Key(f))
             Dim answer As Action(Of Form) = AddressOf CloseForm
             If i >= 0 Then
                 answer = answers(i).Value

@@ -32,12 +32,14 @@ Public Module Fixture
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub
 
-    ''' <summary>A copy of the template beside an empty document folder; the program uses both.</summary>
+    ''' <summary>A copy of the embedded template beside an empty document folder; the program uses both.</summary>
     Public Function NewDatabase() As String
         Dim dir As String = Path.Combine(Path.GetTempPath, "itm-" & Guid.NewGuid.ToString("N"))
         Directory.CreateDirectory(dir)
         Dim file As String = Path.Combine(dir, "test.mh")
-        IO.File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "mhitmanager.mh"), file)
+        Using r As Stream = GetType(frmLogin).Assembly.GetManifestResourceStream("ITManager.mhitmanager.mh"), w As Stream = IO.File.Create(file)
+            r.CopyTo(w)
+        End Using
         modSys.sDatabase = file
         modSys.mhs.DocPath = Path.Combine(dir, "docs")
         ' the database is as new as the program (under the test runner the entry assembly,

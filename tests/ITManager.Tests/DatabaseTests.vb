@@ -1,0 +1,126 @@
+''' <summary>Login, licence, database update, reorganisation and custom fields.</summary>
+Public Class DatabaseTests
+
+    Private Shared Sub ActivateDemo()
+        Using d As New Dialogs
+            Dim f As New frmLicence
+            f.Show()
+            f.rb2.Checked = True
+            f.cmdOK.PerformClick()
+        End Using
+    End Sub
+
+    Private Shared Function Login(ByVal password As String) As List(Of String)
+        Using d As New Dialogs
+            loginState = False
+            saveRegKey("sqldefaultdatabase", sDatabase)
+            Dim f As New frmLogin
+            f.Show()
+            f.tPass.Text = password
+            f.login()
+            Pump()
+            If Not f.IsDisposed Then f.Dispose()
+            Return d.Texts
+        End Using
+    End Function
+
+    <Fact>
+    Public Sub LoginNeedsTheSystemPassword()
+        Ui(Sub()
+               NewDatabase()
+               ActivateDemo()
+               mhs.syspass = "geheim1"
+               mhs.syspass1 = "geheim1"
+               mhs.SaveSettings()
+               Assert.Contains(Login("falsch"), Function(t) t.Contains("Ungültige Anmeldung"))
+               Assert.False(loginState)
+               Login("geheim1")
+               Assert.True(loginState)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LockedDatabaseOpensTheLicenceDialogUntilDemoActivation()
+        Ui(Sub()
+               NewDatabase()
+               Using d As New Dialogs
+                   d.Handle(Of frmLicence)(Sub(f) f.Close())
+                   loginState = False
+                   saveRegKey("sqldefaultdatabase", sDatabase)
+                   Dim login As New frmLogin
+                   login.Show()
+                   login.login()
+                   Pump()
+                   Assert.False(loginState)
+                   Assert.Contains(d.Texts, Function(t) t.StartsWith("Lizenzverwaltung"))
+                   login.Dispose()
+               End Using
+               ActivateDemo()
+               Assert.Equal("1", Decrypt(getStammInfo("Count")))
+               Login("")
+               Assert.True(loginState)
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LicenceFileThatDoesNotDecryptIsRefused()
+        Ui(Sub()
+               NewDatabase()
+               Dim file As String = Path.Combine(Path.GetDirectoryName(sDatabase), "fremd.lic")
+               IO.File.WriteAllText(file, Convert.ToBase64String(Text.Encoding.UTF8.GetBytes("keine Lizenz, nur Text")))
+               Using d As New Dialogs
+                   Dim f As New frmLicence
+                   f.Show()
+                   f.rb1.Checked = True
+                   d.Handle("DialogForm", Sub(dlg)
+                                              Dialogs.AllControls(dlg).OfType(Of ComboBox)().First(Function(c) c.Text = "").Text = file
+                                              Dialogs.PressButton(dlg, "Open")
+                                          End Sub)
+                   f.cmdOK.PerformClick()
+                   Pump()
+                   Assert.Contains(d.Texts, Function(t) t.Contains("Datei kann nicht entschlüsselt werden!"))
+                   f.Close()
+               End Using
+               Assert.Equal("LOCKED", Decrypt(getStammInfo("Company")))
+           End Sub)
+    End Sub
+
+
+
+    <Fact>
+    Public Sub OlderDatabaseIsUpdatedAtLogin()
+        Ui(Sub()
+               NewDatabase()
+               execSQL("alter table tTickets drop fBearbeiter")
+               mhs.saveData2DB("Database", "1.0.0.0")
+               Dim db As New clsDatabase
+               Assert.Equal(0, db.ExistsColumn("tTickets", "fBearbeiter"))
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   Dim login As New frmLogin
+                   login.VersionsCheck()
+                   Pump()
+                   login.Dispose()
+               End Using
+               Assert.Equal(1, db.ExistsColumn("tTickets", "fBearbeiter"))
+               Assert.Equal(Global.ITManager.My.MyProject.Application.Info.Version.ToString, getStammInfo("Database"))
+               db.dbSQL.Close()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReorganisationCompactsTheDatabase()
+        Ui(Sub()
+               Dim file As String = NewDatabase()
+               execSQL("insert into tStamm (fldArt, fldWert) values ('Standort', 'Keller')")
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   repairDB()
+                   Assert.Contains(d.Texts, Function(t) t.Contains("Reorganisation der Datenbank  durchgeführt!"))
+               End Using
+               Assert.True(IO.File.Exists(file))
+               Assert.Equal("Keller", get_RetVal1("Standort", "tStamm", "fldWert", "fldArt"))
+           End Sub)
+    End Sub
+
+End Class
