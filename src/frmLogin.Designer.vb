@@ -211,7 +211,6 @@ Partial Class frmLogin
         Me.cAddDatabase.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.cAddDatabase.TextImageRelation = System.Windows.Forms.TextImageRelation.ImageBeforeText
         Me.cAddDatabase.UseVisualStyleBackColor = False
-        Me.cAddDatabase.Visible = False
         '
         'GroupBox2
         '

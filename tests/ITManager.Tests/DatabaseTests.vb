@@ -123,4 +123,66 @@ Public Class DatabaseTests
            End Sub)
     End Sub
 
+    ' Job: custom fields through frmSachmerkmal and frmSachmerkmalDetail.
+    <Fact>
+    Public Sub CustomFieldsOfEveryTypeAreAddedRenamedMovedAndDeleted()
+        Ui(Sub()
+               NewDatabase()
+               Dim types() As String = {"Textbox", "Textbox (Mehrzeilig)", "Kategorie", "Checkbox", "Zahlenfeld", "Datum", "Dateiauswahl", "Verzeichnisauswahl", "E-Mail", "Internetadresse"}
+               Dim f As New frmSachmerkmal
+               f.Show()
+               f.tbHardware.PerformClick()
+               For Each t As String In types
+                   Using d As New Dialogs
+                       d.Handle(Of frmSachmerkmalDetail)(Sub(x)
+                                                             x.tSubject.Text = "Feld " & t
+                                                             x.tTyp.Text = t
+                                                             x.cOK.PerformClick()
+                                                         End Sub)
+                       f.tbADDDB.PerformClick()
+                       Pump(100)
+                   End Using
+               Next
+               Dim db As New clsDatabase
+               For i As Integer = 1 To types.Length
+                   Assert.Equal(1, db.ExistsColumn("tHardware", "fIndividual" & i))
+               Next
+               Assert.Equal(types.Length, f.gridmain.RowCount)
+               Assert.Equal(types.Length, CInt(getDSSQL("select count(*) from tsFields where fModul = 0 and fIndividual = -1", 0)))
+               ' a Yes/No field is never NULL
+               execSQL("insert into tHardware (fNetbiosname) values ('PC1')")
+               Assert.Equal(0, CInt(getDSSQL("select count(*) from tHardware where fIndividual4 is null", 0)))
+
+               ' rename the first, move the second up, delete the last
+               f.gridmain.CurrentCell = f.gridmain.Rows(0).Cells(2)
+               Using d As New Dialogs
+                   d.Handle(Of frmSachmerkmalDetail)(Sub(x)
+                                                         x.tSubject.Text = "Seriennummer"
+                                                         x.cOK.PerformClick()
+                                                     End Sub)
+                   f.tbEdit.PerformClick()
+               End Using
+               Assert.Equal("Seriennummer", get_RetVal1("fIndividual1", "tsFields", "fAlias", "fField"))
+               f.gridmain.CurrentCell = f.gridmain.Rows(1).Cells(2)
+               f.tbUp.PerformClick()
+               Assert.Equal("1", get_RetVal1("fIndividual2", "tsFields", "fSort1", "fField"))
+               Assert.Equal("2", get_RetVal1("fIndividual1", "tsFields", "fSort1", "fField"))
+               f.gridmain.CurrentCell = f.gridmain.Rows(types.Length - 1).Cells(2)
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   f.tbDBDel.PerformClick()
+               End Using
+               Assert.Equal(0, db.ExistsColumn("tHardware", "fIndividual10"))
+               Assert.Equal(types.Length - 1, f.gridmain.RowCount)
+               f.Close()
+               db.dbSQL.Close()
+
+               ' the record editor's page shows a label and an input for each field
+               Dim tp As New TabPage
+               loadSearchControls(0, tp)
+               Assert.Equal("Feld Textbox (Mehrzeilig)", tp.Controls(0).Text)
+               Assert.Equal((types.Length - 1) * 2, tp.Controls.Count)
+           End Sub)
+    End Sub
+
 End Class
