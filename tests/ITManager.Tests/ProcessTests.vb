@@ -12,6 +12,14 @@ Public Class ProcessTests
         End Using
     End Function
 
+    ''' <summary>Clicks a point of the login window given in its designer's coordinates (client 478 x 365), scaled as Mono laid it out.</summary>
+    Private Shared Sub ClickAt(ByVal win As String, ByVal x As Integer, ByVal y As Integer)
+        Dim geometry() As String = Xdo("getwindowgeometry --shell " & win).Split(CChar(vbLf))
+        Dim width As Integer = CInt(geometry.First(Function(l) l.StartsWith("WIDTH=")).Substring(6))
+        Dim height As Integer = CInt(geometry.First(Function(l) l.StartsWith("HEIGHT=")).Substring(7))
+        Xdo("mousemove --window " & win & " " & (x * width \ 478) & " " & (y * height \ 365) & " click 1")
+    End Sub
+
     ''' <summary>Starts ITManager.exe in a folder of its own with its own registry (HOME).</summary>
     Private Shared Function StartProgram(ByVal home As String) As Process
         Dim app As String = Path.Combine(home, "app")
@@ -37,8 +45,7 @@ Public Class ProcessTests
         StartProgram(home)
         Try
             Dim win As String = Xdo("search --sync --onlyvisible --name ""Anmeldung IT-Manager""").Split(CChar(vbLf))(0)
-            ' the button "Neue Datenbank..." (group box at 7,80, button at 9,103)
-            Xdo("mousemove --window " & win & " 90 199 click 1")
+            ClickAt(win, 90, 199) ' "Neue Datenbank...": group box at 7,80, button at 9,103
             Xdo("search --sync --onlyvisible --name ""Save As""")
             Xdo("type --delay 20 " & target)
             Xdo("key Return")
@@ -56,6 +63,20 @@ Public Class ProcessTests
         End Try
         sDatabase = target
         Assert.Equal("LOCKED", Decrypt(getStammInfo("Company")))
+    End Sub
+
+    ' Job: the start shows the login; Beenden ends the program.
+    <Fact>
+    Public Sub CancelAtLoginEndsTheProgram()
+        Dim home As String = Path.Combine(Path.GetTempPath, "itm-" & Guid.NewGuid.ToString("N"))
+        Dim program As Process = StartProgram(home)
+        Try
+            Dim win As String = Xdo("search --sync --onlyvisible --name ""Anmeldung IT-Manager""").Split(CChar(vbLf))(0)
+            ClickAt(win, 421, 340) ' "Beenden" at 374,324
+            Assert.True(program.WaitForExit(20000))
+        Finally
+            StopProgram(home)
+        End Try
     End Sub
 
 End Class

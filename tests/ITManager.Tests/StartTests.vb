@@ -13,6 +13,11 @@ Public Class StartTests
                Assert.Equal("DEMO", Decrypt(getStammInfo("Company")))
                Assert.Equal("Ticket Verwaltung", main.lTitel.Text)
                Assert.NotNull(main.gridMain.DataSource)
+               ' licence info from the menu
+               main.mnuLizenz.PerformClick()
+               Dim licence As frmLicence = Application.OpenForms.OfType(Of frmLicence).Single()
+               Assert.Equal("Lizenziert für: DEMO", licence.lCompany.Text)
+               licence.Close()
                CloseMain()
            End Sub)
     End Sub
