@@ -109,6 +109,31 @@ Public Class DatabaseTests
     End Sub
 
     <Fact>
+    Public Sub UpdateFromTheLoginLinkListsWhatItAdds()
+        Ui(Sub()
+               NewDatabase()
+               execSQL("alter table tTickets drop fBearbeiter")
+               Dim log As New List(Of String)
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   d.Handle(Of frmLogin1)(Sub(f) f.cOK.PerformClick())
+                   d.Handle(Of frmDBUpdate)(Sub(f)
+                                                f.cStart.PerformClick()
+                                                log.AddRange(f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))
+                                                f.Close()
+                                            End Sub)
+                   saveRegKey("sqldefaultdatabase", sDatabase)
+                   Dim login As New frmLogin
+                   login.Show()
+                   login.dbAktion("update")
+                   login.Dispose()
+               End Using
+               Assert.Contains("fBearbeiter angelegt", log)
+               Assert.Equal(1, New clsDatabase().ExistsColumn("tTickets", "fBearbeiter"))
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ReorganisationCompactsTheDatabase()
         Ui(Sub()
                Dim file As String = NewDatabase()
