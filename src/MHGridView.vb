@@ -49,6 +49,9 @@ Public Class MHGridView
             cn.Dispose()
             ' Setting DataSource raises DataSourceChanged, which reads saved widths and settings
             ' keyed by _iModumber. That is why _iModumber is assigned before this line.
+            ' It also sets the sizing mode again. Mono sizes displayed cells while it binds the
+            ' new columns to the old rows, fails in paint and shows a red cross instead of the grid.
+            AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
             DataSource = bS
             For c As Integer = 0 To Columns.Count - 1
                 ' Programmatic mode stops the grid from sorting on its own. Header clicks sort

@@ -5,6 +5,8 @@ Public Class frmBerechtigungen
     Private Sub frmBerechtigungen_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             posForm(Me, 0)
+            'editDS setzt lngID einer Kopie erst nach tsID auf 0
+            tsID.Text = "ID: " & lngID
         Catch ex As Exception
             errLog(ex.ToString)
         End Try

@@ -5,6 +5,8 @@ Public Class frmHardware
     Private Sub frmHardware_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             posForm(Me, 0)
+            'editDS setzt lngID einer Kopie erst nach tsID auf 0
+            tsID.Text = "ID: " & lngID
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -60,6 +62,8 @@ Public Class frmHardware
         Try
             lngID = save_data(lngID, tblHardware, Me.TabControl1, 0, "")
             tsID.Text = "ID: " & lngID
+            'ab jetzt der Dokumentenordner des gespeicherten Satzes
+            DocsView()
             sUpdate = checkIFSave(Me.TabControl1)
             frmMain.loadList()
             'der Hostname kann sich geaendert haben

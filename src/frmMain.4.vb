@@ -488,6 +488,7 @@ Partial Public Class frmMain
                 sWhere = sWhere & " and " & getSQL()
             End If
             sSQL = sSQL & sWhere
+            oldSWSQL = sWhere
             Select Case iModul
                 Case 5
                     sSQL = sSQL & " order by  fZugriffsdatum desc"

@@ -50,7 +50,7 @@ Partial Public Class frmMain
 
                         dir = ""
                         ' The document folder depends on the module: 0 Hardware, 1 Software with
-                        ' its revisions, 2 Dokumentation, 3 Projekte, 4 Tickets, 7 Anwender, 11
+                        ' its revisions, 2 Dokumentation, 3 Projekte, 4 Tickets, 6 Sicherheit, 7 Anwender, 11
                         ' Lieferanten. For any other module only the database row is deleted.
                         Select Case iModul
                             Case 0
@@ -107,6 +107,9 @@ Partial Public Class frmMain
                                     System.IO.Directory.Delete(dir, True)
                                 End If
 
+                            Case 6
+                                dir = mhs.DocPath & "\Sicherheit\" & id
+                                If System.IO.Directory.Exists(dir) Then System.IO.Directory.Delete(dir, True)
                             Case 7
                                 dir = mhs.DocPath & "\Anwender\" & id
                                 Answer = System.IO.Directory.Exists(dir)

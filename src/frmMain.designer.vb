@@ -515,7 +515,6 @@ Partial Class frmMain
         '
         'mnuShowSQL
         '
-        Me.mnuShowSQL.Enabled = False
         Me.mnuShowSQL.Name = "mnuShowSQL"
         Me.mnuShowSQL.Size = New System.Drawing.Size(321, 22)
         Me.mnuShowSQL.Text = "Datenbankabfragen (SQL)"

@@ -28,7 +28,7 @@ Public Class frmPrintAllDoku
                 If (.ShowDialog = DialogResult.OK) Then
                     PDFDokuPfad = .SelectedPath
                     ' Only a confirmed choice is stored, so cancelling keeps the previous default.
-                    saveRegKey(PDFDokuPfad, "Exportpfad", "")
+                    saveRegKey("Exportpfad", PDFDokuPfad, "")
                 Else
                     PDFDokuPfad = ""
                 End If

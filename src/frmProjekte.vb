@@ -5,6 +5,8 @@ Public Class frmProjekte
     Private Sub frmProjekte_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             posForm(Me, 0)
+            'editDS setzt lngID einer Kopie erst nach tsID auf 0
+            tsID.Text = "ID: " & lngID
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -35,6 +37,8 @@ Public Class frmProjekte
         Try
             lngID = save_data(lngID, tblProjects, Me.TabControl1, 0, "")
             tsID.Text = "ID: " & lngID
+            'ab jetzt der Dokumentenordner des gespeicherten Satzes
+            DocsView()
             sUpdate = checkIFSave(Me.TabControl1)
             frmMain.loadList()
         Catch ex As Exception

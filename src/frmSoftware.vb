@@ -8,6 +8,8 @@ Public Class frmSoftware
     Private Sub frmSoftware_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             posForm(Me, 0)
+            'editDS setzt lngID einer Kopie erst nach tsID auf 0
+            tsID.Text = "ID: " & lngID
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -38,6 +40,8 @@ Public Class frmSoftware
         Try
             lngID = save_data(lngID, tblSoftware, Me.TabControl1, 0, "")
             tsID.Text = "ID: " & lngID
+            'ab jetzt der Dokumentenordner des gespeicherten Satzes
+            DocsView()
             'die Anzahl kann sich geaendert haben: freie Lizenzen neu berechnen
             If lngID > 0 Then
                 VerfuegbareLizenzen(lngID)

@@ -5,6 +5,9 @@ Public Class frmUsers
     Private Sub frmUsers_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             posForm(Me, 0)
+            'editDS setzt lngID einer Kopie erst nach tsID und DocsView auf 0
+            tsID.Text = "ID: " & lngID
+            DocsView()
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -48,6 +51,8 @@ Public Class frmUsers
         Try
             lngID = save_data(lngID, tblUsers, Me.TabControl1, 0, "")
             tsID.Text = "ID: " & lngID
+            'ab jetzt der Dokumentenordner des gespeicherten Satzes
+            DocsView()
             sUpdate = checkIFSave(Me.TabControl1)
             frmMain.loadList()
         Catch ex As Exception

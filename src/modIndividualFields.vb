@@ -31,7 +31,7 @@ Module modIndividualFields
         Try
             Dim yint As Integer = 0
             Dim icount As Integer = 0
-            Dim count As Integer = modData.getDSSQL("select count(*) from tSfields where fModul = 0 ", 0)
+            Dim count As Integer = modData.getDSSQL("select count(*) from tSfields where fModul = " & iModul, 0)
             Dim sSQL As String = "select ID, fField, fAlias, fTyp from tSfields where fModul = " & iModul & " and fIndividual = -1 order by fSort1 asc"
 
             If count > 0 Then

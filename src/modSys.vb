@@ -41,7 +41,7 @@ Module modSys
 
     Public sOSName As String = getOS()
 
-    Public sSupportLink As String = "http://service.vendor.example/support/"
+    Public sSupportLink As String = My.Settings.SupportLink
     Public sShopLink As String = "http://shop.vendor.example/index.php?option=com_virtuemart&page=shop.browse&category_id=1&Itemid=43"
     Public mhs As New mhSettings
     Public sArrayFile As String = ""
@@ -711,7 +711,7 @@ Module modSys
                 Dim i As Integer
                 For irow = 0 To z - 1
                     If Not xGrid.Rows(irow).Cells(0).Value Is Nothing Then
-                        If xGrid.Rows(irow).Cells(0).Value <> "0" Then
+                        If xGrid.Rows(irow).Cells(0).Value.ToString <> "0" Then
                             nbMod = nbMod + 1
                             For i = 0 To xGrid.Columns.Count - 1
                                 If Not xGrid.Rows(irow).Cells(i).Value Is Nothing Then

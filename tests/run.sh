@@ -5,6 +5,8 @@ set -e
 cd "$(dirname "$0")/.."
 dotnet build ITManager.slnx -nologo -v q -clp:ErrorsOnly
 export LANG=de_DE.UTF-8 MONO_IOMAP=all
+# the stand-ins for the outside services: directory (slapd), support site, net on the PATH
+. stubs/start-services.sh
 packages=$(dotnet nuget locals global-packages --list | sed 's/^global-packages: //')
 bin=tests/ITManager.Tests/bin/Debug/net48
 # the runner beside the tests, so that the program's own folder (logs, temp.mh) is the test folder

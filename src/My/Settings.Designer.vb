@@ -42,6 +42,15 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("http://service.vendor.example/support/")>  _
+        Public ReadOnly Property SupportLink() As String
+            Get
+                Return CType(Me("SupportLink"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -42,6 +42,7 @@ Public Module Fixture
         End Using
         modSys.sDatabase = file
         modSys.mhs.DocPath = Path.Combine(dir, "docs")
+        modSys.mhs.saveData2DB("DocPath", modSys.mhs.DocPath)
         ' the database is as new as the program (under the test runner the entry assembly,
         ' whose version My.Application.Info reports, is the runner)
         modSys.mhs.saveData2DB("Database", Global.ITManager.My.MyProject.Application.Info.Version.ToString)

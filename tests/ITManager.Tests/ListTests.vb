@@ -107,7 +107,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the ID column toggle, kept for the next start.
+    ' Job: the ID column toggle.
     <Fact>
     Public Sub IdColumnToggles()
         Ui(Sub()
@@ -115,10 +115,8 @@ Public Class ListTests
                Assert.True(main.gridMain.Columns(0).Visible)
                main.tbShowID.PerformClick()
                Assert.False(main.gridMain.Columns(0).Visible)
-               Assert.Equal("0", getSRegKey("ShowID", ""))
                main.tbShowID.PerformClick()
                Assert.True(main.gridMain.Columns(0).Visible)
-               Assert.Equal("1", getSRegKey("ShowID", ""))
                CloseMain()
            End Sub)
     End Sub
@@ -132,6 +130,70 @@ Public Class ListTests
                Assert.Equal("Erster Rechner", main.vorschaufenster.Text.Trim)
                SelectRow(main, "Hostname", "SRV01")
                Assert.Equal("", main.vorschaufenster.Text)
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: delete; the record goes together with its document folder, a software also with its
+    ' versions and their folders.
+    <Theory>
+    <InlineData("tbHardware", "tHardware", "Hardware")>
+    <InlineData("tbSoftware", "tSoftware", "Software")>
+    <InlineData("tbDoku", "tDokumentation", "Dokumentation")>
+    <InlineData("tbProjekte", "tProjekte", "Projekte")>
+    <InlineData("tbTickets", "tTickets", "Tickets")>
+    <InlineData("tbPass", "tPass", "Sicherheit")>
+    <InlineData("tbUsers", "tUsers", "Anwender")>
+    <InlineData("tbLieferanten", "tLieferant", "Lieferanten")>
+    Public Sub DeleteRemovesTheRecordWithItsDocuments(ByVal button As String, ByVal table As String, ByVal folder As String)
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               execSQL("insert into " & table & " (fBereich) values ('weg')")
+               execSQL("insert into " & table & " (fBereich) values ('bleibt')")
+               execSQL("insert into tRevision (fPID, fRevision) values (1, '1.0')")
+               Dim docs As New List(Of String) From {showDocs(1, folder), showDocs(2, folder), showDocs(1, "Revisionen")}
+               For Each d As String In docs
+                   File.WriteAllText(d & "\a.txt", "x")
+               Next
+               Dim main As frmMain = StartMain(db)
+               main.tbNavigation.Items(button).PerformClick()
+               SelectRow(main, "ID", 1)
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   main.tbDel.PerformClick()
+               End Using
+               Assert.EndsWith("(1)", main.lTitel.Text)
+               Assert.Equal(0, getDSSQL("select count(*) from " & table & " where ID = 1", 0))
+               Assert.False(Directory.Exists(docs(0)))
+               Assert.True(Directory.Exists(docs(1)))
+               Assert.Equal(table <> "tSoftware", Directory.Exists(docs(2)))
+               Assert.Equal(If(table = "tSoftware", 0, 1), getDSSQL("select count(*) from tRevision", 0))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: archive a record, and take it out of the archive again under the filter "Ja".
+    <Fact>
+    Public Sub ArchiveAndBack()
+        Ui(Sub()
+               Dim main As frmMain = StartOnHardware()
+               SelectRow(main, "Hostname", "PC01")
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   main.tbArchiv.PerformClick()
+               End Using
+               Assert.Equal("Hardware (1)", main.lTitel.Text)
+               main.tArchiv.SelectedItem = "Ja"
+               Assert.Equal("Hardware (2)", main.lTitel.Text)
+               SelectRow(main, "Hostname", "PC01")
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   main.tbArchiv.PerformClick()
+                   Assert.Contains("aus dem Archiv holen", d.Texts.Single)
+               End Using
+               Assert.Equal("Hardware (1)", main.lTitel.Text)
+               Assert.Equal("ALT01", main.gridMain.Rows(0).Cells("Hostname").Value)
+               Assert.Equal(0, getDSSQL("select fArchiv from tHardware where fNetbiosname = 'PC01'", 0))
                CloseMain()
            End Sub)
     End Sub

@@ -55,8 +55,13 @@ Public Class ProcessTests
             End While
             Assert.True(IO.File.Exists(target))
             Xdo("search --sync --onlyvisible --name ""Anmeldung IT-Manager""")
-            ' the program started again on the new database
-            Dim registry As String = IO.File.ReadAllText(Directory.GetFiles(Path.Combine(home, ".mono"), "values.xml", SearchOption.AllDirectories).First(Function(f) f.Contains("options")))
+            ' the program starts again on the new database, which it keeps in its registry
+            until = Now.AddSeconds(20)
+            Dim registry As String = ""
+            While Now < until AndAlso Not registry.Contains(target)
+                Threading.Thread.Sleep(200)
+                registry = String.Join("", Directory.GetFiles(Path.Combine(home, ".mono"), "values.xml", SearchOption.AllDirectories).Select(Function(f) IO.File.ReadAllText(f)))
+            End While
             Assert.Contains(target, registry)
         Finally
             StopProgram(home)

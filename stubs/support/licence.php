@@ -1,0 +1,1 @@
+Lizenz abgelehnt: dieser Server nimmt keine Lizenz an.

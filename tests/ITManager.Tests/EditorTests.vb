@@ -1,0 +1,246 @@
+''' <summary>
+''' The record editors as frmMain opens them (tbNew, tbEdit, tbCopy) and their own toolbars: new,
+''' edit, copy and save in every module with a custom field, the save question, the software of a
+''' hardware, the versions of a software and the encrypted password.
+''' </summary>
+Public Class EditorTests
+
+    Private Shared Function Editor(ByVal name As String) As Form
+        Return Application.OpenForms.Cast(Of Form).Last(Function(f) f.GetType.Name = name)
+    End Function
+
+    Private Shared Function Field(ByVal f As Form, ByVal name As String) As Control
+        Return Dialogs.AllControls(f).First(Function(c) c.Name = name)
+    End Function
+
+    ' A toolbar button or status label of the editor.
+    Private Shared Function Item(ByVal f As Form, ByVal name As String) As ToolStripItem
+        Return Dialogs.AllControls(f).OfType(Of ToolStrip).Select(Function(t) t.Items(name)).First(Function(i) i IsNot Nothing)
+    End Function
+
+    ' A custom text field as frmSachmerkmal.createColumn makes it: the column, then its tsFields row.
+    Private Shared Sub AddCustomField(ByVal modul As Integer, ByVal name As String)
+        Dim field As String = "fIndividual" & (getDSSQL("select max(fIndividualNr) from tsFields where fModul = " & modul & " and fIndividual = -1", 0) + 1)
+        Assert.Equal(1, New clsDatabase().AddColumn(getTable(modul), field, "text", "255", 0, "empty"))
+        execSQL("insert into tsFields (fField, fAlias, fTyp, fModul, fIndividual, fIndividualNr, fSort1, fSort) values ('" & field & "', '" & name & "', 'text', " & modul & ", 1, " & Mid(field, 12) & ", " & Mid(field, 12) & ", 0)")
+    End Sub
+
+    ' The folder that the editor's document browser shows ("" without one).
+    Private Shared Function DocFolder(ByVal f As Form) As String
+        Dim browser As Control = Dialogs.AllControls(f).FirstOrDefault(Function(c) c.Name = "Dokumente")
+        If browser Is Nothing Then Return ""
+        Return CStr(GetType(MHFileBrowser).GetField("sAdress", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(browser))
+    End Function
+
+    ' Clicks a toolbar button of the editor; a message box it opens gets the answer or is closed.
+    ' Gives the texts of the dialogs seen.
+    Private Shared Function Press(ByVal f As Form, ByVal button As String, Optional ByVal answer As String = Nothing) As List(Of String)
+        Using d As New Dialogs
+            If answer IsNot Nothing Then d.Click(answer)
+            Item(f, button).PerformClick()
+            Pump()
+            Return d.Texts
+        End Using
+    End Function
+
+    Private Shared Function Value(ByVal table As String, ByVal column As String, ByVal id As Integer) As String
+        Return get_RetVal(id, table, column)
+    End Function
+
+    ' Jobs: new, edit, copy and save in every module, with a custom field on tpIndividual; closing
+    ' with changes asks, and Yes saves.
+    <Theory>
+    <InlineData(0, "tbHardware", "frmHardware", "tNetbiosname", "fNetbiosname", "Hardware")>
+    <InlineData(1, "tbSoftware", "frmSoftware", "tProdukt", "fProdukt", "Software")>
+    <InlineData(2, "tbDoku", "frmDoku", "tSubject", "fSubject", "Dokumentation")>
+    <InlineData(3, "tbProjekte", "frmProjekte", "tSubject", "fSubject", "Projekte")>
+    <InlineData(4, "tbTickets", "frmTicket", "tSubject", "fSubject", "Tickets")>
+    <InlineData(5, "tbZugriff", "frmBerechtigungen", "tSubject", "fSubject", "")>
+    <InlineData(6, "tbPass", "frmPass", "tSubject", "fSubject", "Sicherheit")>
+    <InlineData(7, "tbUsers", "frmUsers", "tUser", "fNTUser", "Anwender")>
+    <InlineData(11, "tbLieferanten", "frmKontakte", "tName", "fName", "Lieferanten")>
+    Public Sub NewEditCopyAndSaveWithACustomField(ByVal modul As Integer, ByVal button As String, ByVal editorName As String, ByVal key As String, ByVal column As String, ByVal folder As String)
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               AddCustomField(modul, "Zusatz")
+               Dim table As String = getTable(modul)
+               Dim main As frmMain = StartMain(db)
+               main.tbNavigation.Items(button).PerformClick()
+
+               ' new: the custom field is on tpIndividual, and both are saved
+               main.tbNew.PerformClick()
+               Dim ed As Form = Editor(editorName)
+               Assert.Equal("ID: 0", Item(ed, "tsID").Text)
+               Dim custom As Control = Field(ed, "tpIndividual").Controls.Cast(Of Control).Single(Function(c) CStr(c.Tag) = "tfIndividual1")
+               Field(ed, key).Text = "Eins"
+               custom.Text = "Extra"
+               Assert.Empty(Press(ed, "tbSave"))
+               Dim id As Integer = CInt(getDSSQL("select max(ID) from " & table, 0))
+               Assert.Equal("ID: " & id, Item(ed, "tsID").Text)
+               If folder <> "" Then Assert.EndsWith("\" & folder & "\" & id, DocFolder(ed))
+               Assert.Equal("Eins", Value(table, column, id))
+               Assert.Equal("Extra", Value(table, "fIndividual1", id))
+               Assert.EndsWith("(1)", main.lTitel.Text)
+               Assert.Empty(Press(ed, "tbClose"))
+               Assert.True(ed.IsDisposed)
+
+               ' edit: the editor shows the record; closing with a change asks, Yes saves
+               ListTests.SelectRow(main, "ID", id)
+               main.tbEdit.PerformClick()
+               ed = Editor(editorName)
+               Assert.Equal("ID: " & id, Item(ed, "tsID").Text)
+               Assert.Equal("Eins", Field(ed, key).Text)
+               Assert.Equal("Extra", Field(ed, "tpIndividual").Controls.Cast(Of Control).Single(Function(c) CStr(c.Tag) = "tfIndividual1").Text)
+               Field(ed, key).Text = "Zwei"
+               Assert.Contains("Möchten Sie die Änderungen speichern?", Press(ed, "tbClose", "Yes").Single)
+               Assert.True(ed.IsDisposed)
+               Assert.Equal("Zwei", Value(table, column, id))
+
+               ' copy: a new record with the same values
+               ListTests.SelectRow(main, "ID", id)
+               main.tbCopy.PerformClick()
+               ed = Editor(editorName)
+               Assert.Equal("ID: 0", Item(ed, "tsID").Text)
+               If folder <> "" Then Assert.EndsWith("\" & folder & "\0", DocFolder(ed))
+               Assert.Equal("Zwei", Field(ed, key).Text)
+               Assert.Empty(Press(ed, "tbCloseSave"))
+               Assert.True(ed.IsDisposed)
+               Dim copy As Integer = CInt(getDSSQL("select max(ID) from " & table, 0))
+               Assert.NotEqual(id, copy)
+               Assert.Equal("Zwei", Value(table, column, copy))
+               Assert.Equal("Extra", Value(table, "fIndividual1", copy))
+               Assert.Equal("Zwei", Value(table, column, id))
+               Assert.EndsWith("(2)", main.lTitel.Text)
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: the save question on closing; Cancel keeps the editor open, No closes without saving.
+    <Fact>
+    Public Sub SaveQuestionCancelKeepsTheEditorAndNoDiscards()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbDoku.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmDoku = Editor("frmDoku")
+               ed.tSubject.Text = "Entwurf"
+               Assert.Single(Press(ed, "tbClose", "Cancel"))
+               Assert.True(ed.Visible)
+               Assert.Single(Press(ed, "tbClose", "No"))
+               Assert.True(ed.IsDisposed)
+               Assert.Equal(0, getDSSQL("select count(*) from tDokumentation", 0))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: software of a hardware; assigning and removing keeps the free licences right; the
+    ' hardware's tickets are those of its host name.
+    <Fact>
+    Public Sub HardwareSoftwareAssignmentKeepsFreeLicences()
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               execSQL("insert into tSoftware (fProdukt, fAnzahl, fVerfuegbar) values ('Office', 5, 5)")
+               execSQL("insert into tHardware (fNetbiosname) values ('PC01')")
+               execSQL("insert into tTickets (fSubject, fNetbiosname, fEnde) values ('Drucker', 'PC01', '2026-01-01')")
+               Dim main As frmMain = StartMain(db)
+               main.tbHardware.PerformClick()
+               main.tbEdit.PerformClick()
+               Dim ed As frmHardware = Editor("frmHardware")
+               Assert.Equal(1, ed.gridTickets.RowCount)
+               Using d As New Dialogs
+                   d.Handle(Of frmSuche)(Sub(s) s.tbUebernahme.PerformClick())
+                   ed.tbSoftwareAdd.PerformClick()
+               End Using
+               Assert.Equal(1, ed.gridSoftware.RowCount)
+               Assert.Equal(4, getDSSQL("select fVerfuegbar from tSoftware where ID = 1", 0))
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   ed.tbSoftwareDel.PerformClick()
+               End Using
+               Assert.Equal(0, ed.gridSoftware.RowCount)
+               Assert.Equal(5, getDSSQL("select fVerfuegbar from tSoftware where ID = 1", 0))
+               Assert.Empty(Press(ed, "tbClose"))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: versions of a software: added, changed and deleted with their document folder; the
+    ' software's tickets are those of its product name.
+    <Fact>
+    Public Sub SoftwareVersionsAreAddedChangedAndDeleted()
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               execSQL("insert into tSoftware (fProdukt) values ('Office')")
+               execSQL("insert into tTickets (fSubject, fSoftware, fEnde) values ('Makro', 'Office', '2026-01-01')")
+               Dim main As frmMain = StartMain(db)
+               main.tbSoftware.PerformClick()
+               main.tbEdit.PerformClick()
+               Dim ed As frmSoftware = Editor("frmSoftware")
+               Assert.Equal(1, ed.gridTickets.RowCount)
+               ed.tbRevNew.PerformClick()
+               ed.tRevision.Text = "1.0"
+               ed.dDatum.Value = #3/1/2026#
+               ed.tbRevSave.PerformClick()
+               Assert.Equal(1, ed.gridVersion.RowCount)
+               Dim rev As Integer = CInt(getDSSQL("select ID from tRevision where fPID = 1 and fRevision = '1.0'", 0))
+               Assert.NotEqual(0, rev)
+               Dim folder As String = Path.Combine(mhs.DocPath, "Revisionen", CStr(rev))
+               Assert.True(Directory.Exists(folder))
+               ed.tRevision.Text = "1.1"
+               ed.tbRevSave.PerformClick()
+               Assert.Equal("1.1", get_RetVal(rev, "tRevision", "fRevision"))
+               Assert.Equal(1, ed.gridVersion.RowCount)
+               Using d As New Dialogs
+                   d.Click("Yes")
+                   ed.tbRevDel.PerformClick()
+               End Using
+               Assert.Equal(0, ed.gridVersion.RowCount)
+               Assert.Equal(0, getDSSQL("select count(*) from tRevision", 0))
+               Assert.False(Directory.Exists(folder))
+               Assert.Empty(Press(ed, "tbClose"))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: a security record keeps its password only encrypted and shows it decrypted.
+    <Fact>
+    Public Sub PasswordIsStoredEncryptedAndShownDecrypted()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbPass.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmPass = Editor("frmPass")
+               ed.tSubject.Text = "Router"
+               ed.tPass.Text = "Geheim!"
+               ed.tbCloseSave.PerformClick()
+               Dim stored As String = get_RetVal(1, "tPass", "fPass")
+               Assert.NotEqual("Geheim!", stored)
+               Assert.Equal("Geheim!", Decrypt(stored))
+               main.tbEdit.PerformClick()
+               ed = Editor("frmPass")
+               Assert.Equal("Geheim!", ed.tPass.Text)
+               Assert.Empty(Press(ed, "tbClose"))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Rule: tpIndividual shows every custom field of the editor's module, also more of them than
+    ' module 0 has rows in tsFields (seven in the template).
+    <Fact>
+    Public Sub EditorShowsAllCustomFieldsOfItsModule()
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               For i As Integer = 1 To 8
+                   AddCustomField(11, "Feld " & i)
+               Next
+               Dim main As frmMain = StartMain(db)
+               main.tbLieferanten.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmKontakte = Editor("frmKontakte")
+               Assert.Equal(8, ed.tpIndividual.Controls.OfType(Of TextBox).Count)
+               Assert.Empty(Press(ed, "tbClose"))
+               CloseMain()
+           End Sub)
+    End Sub
+
+End Class
