@@ -382,8 +382,9 @@ Public Class MHDatePicker
             Else
                 ' When value is set to <> null, then show the value.
                 mdtmValue = Value
-                ' Only real dates are passed to the base control, which then raises
-                ' OnValueChanged.
+                ' Only real dates are passed to the base control, which raises OnValueChanged
+                ' only for a changed date, so the date is made visible here as well.
+                CustomFormat = "dd.MM.yyyy"
                 MyBase.Value = mdtmValue
             End If
 
@@ -480,6 +481,7 @@ Public Class MHDatePicker
             End If
 
         End If
+        MyBase.OnKeyDown(e)
 
     End Sub
 
@@ -499,6 +501,7 @@ Public Class MHDatePicker
             ' Make the shortcut menu visible.
             Me.ContextMenu = contextmenu1
         End If
+        MyBase.OnMouseDown(e)
     End Sub
 
     Private Sub mnuI1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

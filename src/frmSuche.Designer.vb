@@ -59,6 +59,7 @@ Partial Class frmSuche
         '
         Me.tbSucheText.Name = "tbSucheText"
         Me.tbSucheText.Size = New System.Drawing.Size(100, 25)
+        Me.tbSucheText.TextBox.MinimumSize = New System.Drawing.Size(100, 0)
         '
         'tbUebernahme
         '

@@ -13,6 +13,7 @@ Public Class frmSuche
 
     Private Sub FormLoad(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         Call posForm(Me, 0)
+        Me.ActiveControl = tbSucheText.Control
     End Sub
 
     Private Sub frmSuche_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing

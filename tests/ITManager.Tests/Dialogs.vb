@@ -8,6 +8,7 @@ Public Class Dialogs
 
     Private ReadOnly answers As New List(Of KeyValuePair(Of Func(Of Form, Boolean), Action(Of Form)))
     Private ReadOnly known As New HashSet(Of Form)
+    Private ReadOnly answered As New List(Of Form)
     Private WithEvents timer As New Timer With {.Interval = 50}
     Private failure As Exception
     Public ReadOnly Texts As New List(Of String)
@@ -53,6 +54,7 @@ Public Class Dialogs
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList
             If known.Contains(f) OrElse Not f.Visible OrElse Not f.Modal Then Continue For
             known.Add(f)
+            answered.Add(f)
             Texts.Add(f.Text & ": " & String.Join(" ", AllControls(f).Where(Function(c) TypeOf c IsNot Button).Select(Function(c) c.Text)) & MessageText(f))
             Dim i As Integer = answers.FindIndex(Function(a) a.Key(f))
             Dim answer As Action(Of Form) = AddressOf CloseForm
@@ -87,6 +89,11 @@ Public Class Dialogs
     Public Sub Dispose() Implements IDisposable.Dispose
         timer.Stop()
         timer.Dispose()
+        ' disposed while their owners live: Mono's finalizer of a dialog lays out its owner, whose
+        ' fonts may be gone by then, and that ends the test process
+        For Each f As Form In answered.Where(Function(a) Not a.Visible)
+            f.Dispose()
+        Next
         If failure IsNot Nothing Then Throw New Exception("Dialog: " & failure.Message, failure)
     End Sub
 

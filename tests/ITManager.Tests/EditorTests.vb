@@ -177,11 +177,14 @@ Public Class EditorTests
                main.tbEdit.PerformClick()
                Dim ed As frmSoftware = Editor("frmSoftware")
                Assert.Equal(1, ed.gridTickets.RowCount)
+               ed.TabControl1.SelectedTab = ed.tpVersionen
                ed.tbRevNew.PerformClick()
                ed.tRevision.Text = "1.0"
                ed.dDatum.Value = #3/1/2026#
                ed.tbRevSave.PerformClick()
                Assert.Equal(1, ed.gridVersion.RowCount)
+               ' the saved version comes back into the editor with its date shown
+               Assert.Equal("01.03.2026", ed.dDatum.Text)
                Dim rev As Integer = CInt(getDSSQL("select ID from tRevision where fPID = 1 and fRevision = '1.0'", 0))
                Assert.NotEqual(0, rev)
                Dim folder As String = Path.Combine(mhs.DocPath, "Revisionen", CStr(rev))
@@ -197,6 +200,35 @@ Public Class EditorTests
                Assert.Equal(0, ed.gridVersion.RowCount)
                Assert.Equal(0, getDSSQL("select count(*) from tRevision", 0))
                Assert.False(Directory.Exists(folder))
+               Assert.Empty(Press(ed, "tbClose"))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: a date is entered in the editor as a user does it: a click on the arrow opens the
+    ' calendar, a click on the day and an arrow key change it; it is saved and shown on reopening.
+    <Fact>
+    Public Sub TicketDateIsEnteredByMouseAndKeysAndShownOnReopening()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbTickets.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmTicket = Editor("frmTicket")
+               ed.tSubject.Text = "Termin"
+               Pump()
+               ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+               ServiceTests.Raise(ed.dEnde, "OnKeyDown", New KeyEventArgs(Keys.Up))
+               Dim entered As Date = ed.dEnde.Value
+               Assert.NotEqual(Now.Date, entered)
+               Dim dropped As Boolean = False
+               AddHandler ed.dEnde.DropDown, Sub() dropped = True
+               ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, ed.dEnde.Width - 5, 5, 0))
+               Assert.True(dropped)
+               Assert.Empty(Press(ed, "tbCloseSave"))
+               Assert.Equal(entered, CDate(Value("tTickets", "fEnde", 1)))
+               main.tbEdit.PerformClick()
+               ed = Editor("frmTicket")
+               Assert.Equal(entered.ToString("dd.MM.yyyy"), ed.dEnde.Text)
                Assert.Empty(Press(ed, "tbClose"))
                CloseMain()
            End Sub)

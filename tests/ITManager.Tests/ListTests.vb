@@ -134,6 +134,23 @@ Public Class ListTests
            End Sub)
     End Sub
 
+    ' Job: the preview is hidden and shown again with the toolbar button below the list, which
+    ' stays inside the window.
+    <Fact>
+    Public Sub PreviewIsHiddenAndShownAgain()
+        Ui(Sub()
+               Dim main As frmMain = StartOnHardware()
+               Dim area As Control = main.SplitContainer1.Panel2
+               main.tbPreviewButton.PerformClick()
+               Pump()
+               Assert.True(main.SplitContainer2.Panel2Collapsed)
+               Assert.True(area.ClientRectangle.Contains(area.RectangleToClient(main.ToolStrip1.RectangleToScreen(main.ToolStrip1.ClientRectangle))))
+               main.tbPreviewButton.PerformClick()
+               Assert.False(main.SplitContainer2.Panel2Collapsed)
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' Job: delete; the record goes together with its document folder, a software also with its
     ' versions and their folders.
     <Theory>

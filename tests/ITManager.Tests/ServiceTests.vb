@@ -66,7 +66,7 @@ Public Class ServiceTests
     End Function
 
     ' Raises a control's event the way Windows Forms does, through its protected On... method.
-    Private Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
+    Friend Shared Sub Raise(ByVal c As Control, ByVal method As String, ByVal e As EventArgs)
         GetType(Control).GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {e})
     End Sub
 

@@ -82,6 +82,9 @@ Public Class ToolTests
                    InList(main.mnuBetriebssysteme, Sub(f)
                                                        Assert.Equal("Stammsatz: OS", f.Text)
                                                        Assert.Equal(26, f.gridSearch.RowCount)
+                                                       ' the search box is shown and takes what is typed
+                                                       Assert.True(f.tbSucheText.Focused)
+                                                       Assert.True(f.tbSucheText.Bounds.Width >= 100)
                                                        f.tbSucheText.Text = "Linux"
                                                        Assert.Equal(1, f.gridSearch.RowCount)
                                                        f.tbDel.PerformClick()
