@@ -73,12 +73,7 @@ Public Class frmBerechtigungen
         saveDS()
     End Sub
 
-    Private Sub tbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbPrint.Click
-        PrintRow(tblAccess, "Zugriff", lngID)
-    End Sub
-
     Private Sub cAnwender_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cAnwender.Click
-        tAnwender.Text = ""
         set_stammtext1("_users", tAnwender, tblUsers, "fNTUser")
     End Sub
 #End Region

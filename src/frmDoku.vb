@@ -66,7 +66,6 @@ Public Class frmDoku
     End Sub
 
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Dokumentations Kategorie", tBereich)
     End Sub
 #End Region

@@ -176,27 +176,22 @@ Public Class frmHardware
     End Sub
 
     Private Sub cAnwender_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cAnwender.Click
-        tAnwender.Text = ""
         set_stammtext1("_users", tAnwender, tblUsers, "fNTUser")
     End Sub
 
     Private Sub cAbteilung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cAbteilung.Click
-        tAbteilung.Text = ""
         set_stammtext("Abteilung", tAbteilung)
     End Sub
 
     Private Sub cHersteller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cHersteller.Click
-        tHersteller.Text = ""
         set_stammtext("Hersteller", tHersteller)
     End Sub
 
     Private Sub cStandort_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cStandort.Click
-        tStandort.Text = ""
         set_stammtext("Standort", tStandort)
     End Sub
 
     Private Sub cLieferant_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cLieferant.Click
-        tLieferant.Text = ""
         set_stammtext1("_lieferant", tLieferant, tblSupplier, "fName")
     End Sub
 #End Region

@@ -67,7 +67,6 @@ Public Class frmKontakte
     End Sub
 
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Lieferantenkategorie", tBereich)
     End Sub
 #End Region

@@ -126,6 +126,15 @@ Partial Public Class frmMain
                     lTitel.Text = "Lieferanten"
 
             End Select
+
+            'Online-Update beim Start pruefen (frmOnlineUpdate: "Beim jedem Start prüfen")
+            If convert2Bol(CInt(getSRegKey("checkonlineupdate", CStr(1)))) Then
+                Dim o As New clsOnlineUpdate
+                If o.checkonlineUpdate() Then
+                    Dim frmUpdate As New frmOnlineUpdate
+                    frmUpdate.Show()
+                End If
+            End If
         Catch ex As Exception
             errLog(ex.ToString())
         End Try

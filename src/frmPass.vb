@@ -68,7 +68,6 @@ Public Class frmPass
     End Sub
 
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Passwort Kategorie", tBereich)
     End Sub
 #End Region

@@ -41,7 +41,6 @@ Partial Class frmProjekte
         Me.ToolStrip = New System.Windows.Forms.ToolStrip()
         Me.tbCloseSave = New System.Windows.Forms.ToolStripButton()
         Me.tbSave = New System.Windows.Forms.ToolStripButton()
-        Me.tbPrint = New System.Windows.Forms.ToolStripButton()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.tbClose = New System.Windows.Forms.ToolStripButton()
         Me.Allgemein.SuspendLayout()
@@ -241,7 +240,7 @@ Partial Class frmProjekte
         '
         'ToolStrip
         '
-        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbCloseSave, Me.tbSave, Me.tbPrint, Me.ToolStripSeparator1, Me.tbClose})
+        Me.ToolStrip.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tbCloseSave, Me.tbSave, Me.ToolStripSeparator1, Me.tbClose})
         Me.ToolStrip.Location = New System.Drawing.Point(0, 0)
         Me.ToolStrip.Name = "ToolStrip"
         Me.ToolStrip.Size = New System.Drawing.Size(757, 25)
@@ -258,13 +257,6 @@ Partial Class frmProjekte
         Me.tbSave.Image = My.Resources.Resources._db1
         Me.tbSave.Name = "tbSave"
         Me.tbSave.Text = "&Speichern"
-        '
-        'tbPrint
-        '
-        Me.tbPrint.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.tbPrint.Image = My.Resources.Resources._printer
-        Me.tbPrint.Name = "tbPrint"
-        Me.tbPrint.Text = "&Drucken"
         '
         'ToolStripSeparator1
         '
@@ -325,7 +317,6 @@ Partial Class frmProjekte
     Friend WithEvents ToolStrip As System.Windows.Forms.ToolStrip
     Friend WithEvents tbCloseSave As System.Windows.Forms.ToolStripButton
     Friend WithEvents tbSave As System.Windows.Forms.ToolStripButton
-    Friend WithEvents tbPrint As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents tbClose As System.Windows.Forms.ToolStripButton
 End Class

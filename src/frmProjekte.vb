@@ -61,17 +61,11 @@ Public Class frmProjekte
         saveDS()
     End Sub
 
-    Private Sub tbPrint_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tbPrint.Click
-        PrintRow(tblProjects, "Projekte", lngID)
-    End Sub
-
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Projektart", tBereich)
     End Sub
 
     Private Sub cVerantwortlich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cVerantwortlich.Click
-        tVerantwortlich.Text = ""
         set_stammtext("IT-Personal", tVerantwortlich)
     End Sub
 #End Region

@@ -18,7 +18,7 @@ Public Class frmRemote
             posFormSave(Me, Me.WindowState)
             ' Once saveDS has run, closing asks nothing further.
             If bolSpeichern = False Then
-                If sOrg <> checkSave(Me.TabControl1) Then
+                If sUpdate <> checkIFSave(Me.TabControl1) Then
                     sFrage = "Möchten Sie die Änderungen speichern?"
                     sAntwort = MessageBox.Show(sFrage, "Speichern", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Select Case sAntwort

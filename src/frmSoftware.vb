@@ -217,22 +217,18 @@ Public Class frmSoftware
     End Sub
 
     Private Sub cHersteller_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cHersteller.Click
-        tHersteller.Text = ""
         set_stammtext("Hersteller", tHersteller)
     End Sub
 
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Softwareart", tBereich)
     End Sub
 
     Private Sub cLizenzart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cLizenzart.Click
-        tLizenzart.Text = ""
         set_stammtext("Lizenz", tLizenzart)
     End Sub
 
     Private Sub cLieferant_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cLieferant.Click
-        tLieferant.Text = ""
         set_stammtext1("_lieferant", tLieferant, tblSupplier, "fName")
     End Sub
 #End Region

@@ -156,7 +156,7 @@ Public Class frmSuche
             If gridSearch.RowCount > 0 Then
 
                 Select Case sKategorie
-                    Case "_users", "_lieferant"
+                    Case "_users", "_lieferant", "_computer", "_software", "_licence"
 
                         MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", 48)
                         Exit Sub
@@ -205,7 +205,7 @@ Public Class frmSuche
             sInf = gridSearch.getCelltext(1)
 
             Select Case sKategorie
-                Case "_users", "_lieferant"
+                Case "_users", "_lieferant", "_computer", "_software", "_licence"
 
                     MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", 48)
                     Exit Sub
@@ -261,8 +261,8 @@ Public Class frmSuche
         Try
 
             Select Case sKategorie
-                ' Only users are blocked here. Suppliers reach EditDS, which rejects them with its
-                ' own message.
+                ' Only users are blocked here. Suppliers, hardware and software reach EditDS, which
+                ' rejects them with its own message.
                 Case "_users"
                     MsgBox("Neue Einträge können nicht angelegt werden!", 48)
                     Exit Sub

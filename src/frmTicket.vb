@@ -96,22 +96,18 @@ Public Class frmTicket
     End Sub
 
     Private Sub cAnforderung_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cAnforderung.Click
-        tAnforderung.Text = ""
         set_stammtext1("_users", tAnforderung, tblUsers, "fNTUser")
     End Sub
 
     Private Sub cHardware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cHardware.Click
-        tHardware.Text = ""
         set_stammtext1("_computer", tHardware, tblHardware, "fNetbiosname")
     End Sub
 
     Private Sub cSoftware_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cSoftware.Click
-        tSoftware.Text = ""
         set_stammtext1("_software", tSoftware, tblSoftware, "fProdukt")
     End Sub
 
     Private Sub cBearbeiter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBearbeiter.Click
-        tBearbeiter.Text = ""
         set_stammtext("IT-Personal", tBearbeiter)
     End Sub
 #End Region

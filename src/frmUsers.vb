@@ -80,7 +80,6 @@ Public Class frmUsers
     End Sub
 
     Private Sub cBereich_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cBereich.Click
-        tBereich.Text = ""
         set_stammtext("Abteilung", tBereich)
     End Sub
 #End Region

@@ -71,6 +71,8 @@ Public Class EditorTests
                main.tbNew.PerformClick()
                Dim ed As Form = Editor(editorName)
                Assert.Equal("ID: 0", Item(ed, "tsID").Text)
+               ' a print button only where PrintModules has a report (not Projekte, Zugriffe)
+               Assert.Equal(modul <> 3 AndAlso modul <> 5, Dialogs.AllControls(ed).OfType(Of ToolStrip).Any(Function(t) t.Items.ContainsKey("tbPrint")))
                Dim custom As Control = Field(ed, "tpIndividual").Controls.Cast(Of Control).Single(Function(c) CStr(c.Tag) = "tfIndividual1")
                Field(ed, key).Text = "Eins"
                custom.Text = "Extra"

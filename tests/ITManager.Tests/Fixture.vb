@@ -61,11 +61,13 @@ Public Module Fixture
     ''' <summary>
     ''' Starts the main window as the program does (frmMain shows frmLogin first) on the given
     ''' database file, logging in with the password; a locked database is activated as a demo on
-    ''' the way, through frmLicence as a user does it.
+    ''' the way, through frmLicence as a user does it. The update check at the start is off
+    ''' unless asked for (frmOnlineUpdate's checkbox).
     ''' </summary>
-    Public Function StartMain(ByVal database As String, Optional ByVal password As String = "") As frmMain
+    Public Function StartMain(ByVal database As String, Optional ByVal password As String = "", Optional ByVal checkUpdate As Boolean = False) As frmMain
         Global.ITManager.My.MyProject.Forms.frmMain = Nothing
         modSys.saveRegKey("sqldefaultdatabase", database)
+        modSys.saveRegKey("checkonlineupdate", If(checkUpdate, "1", "0"))
         Dim main As frmMain = Global.ITManager.My.MyProject.Forms.frmMain
         Using d As New Dialogs
             d.Handle(Of frmLogin)(Sub(login)

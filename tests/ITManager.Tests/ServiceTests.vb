@@ -121,6 +121,26 @@ Public Class ServiceTests
            End Sub)
     End Sub
 
+    ' Job: the update check at the start while frmOnlineUpdate's checkbox is on: the update
+    ' window opens for a newer version only.
+    <Fact>
+    Public Sub StartOpensTheUpdateWindowForANewerVersionWhenChecked()
+        Ui(Sub()
+               Dim v As Version = Global.ITManager.My.MyProject.Application.Info.Version
+               Dim newer As String = New Version(v.Major, v.Minor, v.Build + 1, v.Revision).ToString
+               For Each start In {Tuple.Create(newer, True, 1), Tuple.Create(v.ToString, True, 0), Tuple.Create(newer, False, 0)}
+                   Using site = SupportSite(start.Item1)
+                       StartMain(NewDatabase(), checkUpdate:=start.Item2)
+                       Dim shown As List(Of frmOnlineUpdate) = Application.OpenForms.OfType(Of frmOnlineUpdate).ToList
+                       Assert.Equal(start.Item3, shown.Count)
+                       shown.ForEach(Sub(f) f.Close())
+                       CloseMain()
+                   End Using
+               Next
+               modSys.sSupportLink = Global.ITManager.My.MySettings.Default.SupportLink
+           End Sub)
+    End Sub
+
     <Fact>
     Public Sub OnlineUpdateReportsTheSameVersionCurrent()
         Ui(Sub()

@@ -117,9 +117,51 @@ Public Class ToolTests
                    hw.cStandort.PerformClick()
                End Using
                Assert.Equal("Keller", hw.tStandort.Text)
+               ' a chooser closed without a choice leaves the field; a second choice is added
+               Using d As New Dialogs
+                   d.Handle(Of frmSuche)(Sub(f) f.tbClose.PerformClick())
+                   hw.cStandort.PerformClick()
+                   d.Handle(Of frmSuche)(Sub(f) f.tbUebernahme.PerformClick())
+                   hw.cStandort.PerformClick()
+               End Using
+               Assert.Equal("Keller; Archiv", hw.tStandort.Text)
                Using d As New Dialogs
                    d.Click("No")
                    hw.Close()
+               End Using
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: the computer and software choosers of a ticket list hardware and software; adding,
+    ' editing and deleting there is refused and leaves the master data alone.
+    <Fact>
+    Public Sub HardwareAndSoftwareChoosersRefuseToEdit()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               execSQL("insert into tHardware (fNetbiosname) values ('SRV-BETA')", "")
+               execSQL("insert into tSoftware (fProdukt) values ('Office')", "")
+               Dim stamm As Integer = Count("select count(*) from tStamm")
+               main.tbTickets.PerformClick()
+               main.tbNew.PerformClick()
+               Dim t As frmTicket = Open(Of frmTicket)()
+               For Each chooser As Button In {t.cHardware, t.cSoftware}
+                   Using d As New Dialogs
+                       d.Handle(Of frmSuche)(Sub(f)
+                                                 Assert.Equal(1, f.gridSearch.RowCount)
+                                                 f.tbDel.PerformClick()
+                                                 f.tbEdit.PerformClick()
+                                                 f.tbAdd.PerformClick()
+                                                 f.Close()
+                                             End Sub)
+                       chooser.PerformClick()
+                       Assert.Equal(3, d.Texts.Where(Function(x) x.Contains("Dieser Eintrag kann hier nicht bearbeitet werden!")).Count)
+                   End Using
+               Next
+               Assert.Equal(stamm, Count("select count(*) from tStamm"))
+               Using d As New Dialogs
+                   d.Click("No")
+                   t.Close()
                End Using
                CloseMain()
            End Sub)
@@ -339,6 +381,34 @@ Public Class ToolTests
                main.tbUsers.PerformClick()
                main.mnuCRemote.DropDownItems(0).PerformClick()
                Assert.Equal("-u mmeier", ToolArguments(dir))
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Job: the save question of the remote parameters: an untouched new or opened record closes
+    ' without it, a changed one asks.
+    <Fact>
+    Public Sub RemoteParametersAskToSaveOnlyWhenChanged()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               execSQL("insert into tRemote (fName, fModul) values ('Konsole', 'Hardware')", "")
+               main.mnuRemotes.PerformClick()
+               Dim closing = Function(button As ToolStripItem, name As String) As List(Of String)
+                                 button.PerformClick()
+                                 Dim r As frmRemote = Open(Of frmRemote)()
+                                 If name IsNot Nothing Then r.tName.Text = name
+                                 Using d As New Dialogs
+                                     d.Click("No")
+                                     r.tbClose.PerformClick()
+                                     Pump()
+                                     Assert.True(r.IsDisposed)
+                                     Return d.Texts
+                                 End Using
+                             End Function
+               Assert.Empty(closing(main.tbNew, Nothing))
+               Assert.Empty(closing(main.tbEdit, Nothing))
+               Assert.Contains("Möchten Sie die Änderungen speichern?", closing(main.tbEdit, "Shell").Single)
+               Assert.Equal("Konsole", get_RetVal(1, "tRemote", "fName"))
                CloseMain()
            End Sub)
     End Sub
