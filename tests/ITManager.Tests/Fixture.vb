@@ -28,6 +28,11 @@ Public Module Fixture
                         Catch ex As Exception
                             failure = ex
                         End Try
+                        ' the step's garbage is finalized while this thread waits: Mono's finalizer
+                        ' of a form lays out its owner, which beside this thread's painting can
+                        ' crash libgdiplus
+                        GC.Collect()
+                        GC.WaitForPendingFinalizers()
                     End Sub)
         If failure IsNot Nothing Then Throw New Exception(failure.Message, failure)
     End Sub

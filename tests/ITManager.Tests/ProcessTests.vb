@@ -4,12 +4,18 @@
 ''' </summary>
 Public Class ProcessTests
 
+    ' A search that meets a window closing on the way ends with BadWindow and finds nothing: it is
+    ' asked again.
     Private Shared Function Xdo(ByVal args As String) As String
-        Using p As Process = Process.Start(New ProcessStartInfo("timeout", "20 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
-            Dim output As String = p.StandardOutput.ReadToEnd()
-            p.WaitForExit()
-            Return output.Trim()
-        End Using
+        Dim until As Date = Now.AddSeconds(20)
+        Dim output As String
+        Do
+            Using p As Process = Process.Start(New ProcessStartInfo("timeout", "20 xdotool " & args) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+                output = p.StandardOutput.ReadToEnd().Trim()
+                p.WaitForExit()
+            End Using
+        Loop While output = "" AndAlso args.StartsWith("search") AndAlso Now < until
+        Return output
     End Function
 
     ''' <summary>Clicks a point of the login window given in its designer's coordinates (client 478 x 365), scaled as Mono laid it out.</summary>
@@ -20,14 +26,14 @@ Public Class ProcessTests
         Xdo("mousemove --window " & win & " " & (x * width \ 478) & " " & (y * height \ 365) & " click 1")
     End Sub
 
-    ''' <summary>Starts ITManager.exe in a folder of its own with its own registry (HOME).</summary>
+    ''' <summary>Starts ITManager.exe in a folder of its own with its own registry (HOME), by its full path, which StopProgram looks for.</summary>
     Private Shared Function StartProgram(ByVal home As String) As Process
         Dim app As String = Path.Combine(home, "app")
         Directory.CreateDirectory(app)
         For Each f As String In Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory)
             IO.File.Copy(f, Path.Combine(app, Path.GetFileName(f)))
         Next
-        Dim psi As New ProcessStartInfo("sh", "-c 'exec mono ITManager.exe >/dev/null 2>&1'") With {.WorkingDirectory = app, .UseShellExecute = False}
+        Dim psi As New ProcessStartInfo("sh", "-c 'exec mono " & Path.Combine(app, "ITManager.exe") & " >/dev/null 2>&1'") With {.WorkingDirectory = app, .UseShellExecute = False}
         psi.EnvironmentVariables("HOME") = home
         Return Process.Start(psi)
     End Function
