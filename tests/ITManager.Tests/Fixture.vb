@@ -20,6 +20,12 @@ Public Module Fixture
             t.SetApartmentState(ApartmentState.STA)
             t.Start()
             ready.WaitOne()
+            ' the loop ends before the runtime shuts down: a UI thread aborted at the shutdown
+            ' runs Windows Forms code beside the finalizers of every object left
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub()
+                                                                host.BeginInvoke(Sub() Application.ExitThread())
+                                                                t.Join(10000)
+                                                            End Sub
         End If
         Dim failure As Exception = Nothing
         host.Invoke(Sub()
@@ -28,9 +34,9 @@ Public Module Fixture
                         Catch ex As Exception
                             failure = ex
                         End Try
-                        ' the step's garbage is finalized while this thread waits: Mono's finalizer
-                        ' of a form lays out its owner, which beside this thread's painting can
-                        ' crash libgdiplus
+                        ' the step's garbage is finalized while this thread waits: Mono's finalizers
+                        ' of forms and combo boxes lay out controls, which beside this thread's
+                        ' own drawing can crash libgdiplus
                         GC.Collect()
                         GC.WaitForPendingFinalizers()
                     End Sub)
