@@ -402,6 +402,8 @@ Public Class MHDatePicker
 
             ' Set the CustomFormat property.
             MyBase.CustomFormat = mstrCustomFormat
+            ' Mono's DateTimePicker repaints on a new Value only, not on a new format.
+            Invalidate()
         End Set
     End Property
 

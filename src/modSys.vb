@@ -69,7 +69,7 @@ Module modSys
         Try
             Dim f As String = sDatabase.ToString
             If f.Length > 0 Then
-                sArrayFile = sArrayFile.Remove(sArrayFile.IndexOf(f), (f.Length + 1))
+                If sArrayFile.IndexOf(f) >= 0 Then sArrayFile = sArrayFile.Remove(sArrayFile.IndexOf(f), (f.Length + 1))
                 sArrayFile = f & Environment.NewLine & sArrayFile
             End If
 
@@ -349,8 +349,8 @@ Module modSys
                 'holen der gespeicherten fenstergröße (fensterbreite, -hoehe) 
                 'wenn keine Informationen vorhanden sind wird Fenster mit der
                 'Groesse von 800x600 angezeigt
-                left = getRegKey("width" & frm.Name, 800)
-                top = getRegKey("height" & frm.Name, 600)
+                left = getRegKey("Width" & frm.Name, 800)
+                top = getRegKey("Height" & frm.Name, 600)
 
                 If left = 0 Then
                     left = 800

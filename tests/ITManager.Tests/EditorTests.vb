@@ -236,6 +236,49 @@ Public Class EditorTests
            End Sub)
     End Sub
 
+    ' Rule (Mono): a date field is redrawn whole when it hides or shows its date: Del clears it,
+    ' "Datum Heute" fills the empty field.
+    <Fact>
+    Public Sub TicketDateFieldIsRedrawnWhenClearedOrSetToToday()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbTickets.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmTicket = Editor("frmTicket")
+               Pump()
+               Dim redrawn As Boolean = False
+               AddHandler ed.dEnde.Invalidated, Sub(s, e) redrawn = redrawn Or e.InvalidRect.Contains(ed.dEnde.ClientRectangle)
+               ServiceTests.Raise(ed.dEnde, "OnKeyDown", New KeyEventArgs(Keys.Delete))
+               Assert.Equal(Date.MinValue, ed.dEnde.Value)
+               Assert.True(redrawn)
+               redrawn = False
+               ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+               ed.dEnde.ContextMenu.MenuItems(1).PerformClick()
+               Assert.Equal(Now.Date, ed.dEnde.Value)
+               Assert.True(redrawn)
+               Press(ed, "tbClose", "No")
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Rule: an editor opens again at the size it was closed with.
+    <Fact>
+    Public Sub EditorOpensAtItsSavedSize()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbTickets.PerformClick()
+               main.tbNew.PerformClick()
+               Dim ed As frmTicket = Editor("frmTicket")
+               ed.Size = New Drawing.Size(1000, 850)
+               Press(ed, "tbClose", "No")
+               main.tbNew.PerformClick()
+               ed = Editor("frmTicket")
+               Assert.Equal(New Drawing.Size(1000, 850), ed.Size)
+               Press(ed, "tbClose", "No")
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' Job: a security record keeps its password only encrypted and shows it decrypted.
     <Fact>
     Public Sub PasswordIsStoredEncryptedAndShownDecrypted()

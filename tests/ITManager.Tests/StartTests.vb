@@ -22,4 +22,18 @@ Public Class StartTests
            End Sub)
     End Sub
 
+    ' Rule: Beenden lists the opened database once, first, in recent.txt.
+    <Fact>
+    Public Sub BeendenListsTheDatabaseInRecentFiles()
+        Ui(Sub()
+               Dim db As String = NewDatabase()
+               Dim main As frmMain = StartMain(db)
+               main.mnuEnd.PerformClick()
+               Dim lines() As String = File.ReadAllLines(appDataITM & "\recent.txt")
+               Assert.Equal(db, lines(0))
+               Assert.Single(lines, db)
+               CloseMain()
+           End Sub)
+    End Sub
+
 End Class
