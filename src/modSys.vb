@@ -69,7 +69,8 @@ Module modSys
         Try
             Dim f As String = sDatabase.ToString
             If f.Length > 0 Then
-                If sArrayFile.IndexOf(f) >= 0 Then sArrayFile = sArrayFile.Remove(sArrayFile.IndexOf(f), (f.Length + 1))
+                Dim i As Integer = sArrayFile.IndexOf(f)
+                If i >= 0 Then sArrayFile = sArrayFile.Remove(i, (f.Length + 1))
                 sArrayFile = f & Environment.NewLine & sArrayFile
             End If
 
