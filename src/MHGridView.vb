@@ -11,7 +11,7 @@ Public Class MHGridView
     Private bFilter As Byte = 0
     Private _iModumber As Integer
     Private _sTable As String = ""
-    Public bS As BindingSource
+    Public bS As New BindingSource
     Private _dtAdpSQL As SqlDataAdapter
     Private _ds As New DataSet
     Public xGrid As DataGridView
@@ -45,6 +45,8 @@ Public Class MHGridView
             dtA.Fill(ds, sTable)
             bS = New BindingSource
             bS.DataSource = ds.Tables(sTable)
+            ' dscancel takes back the changes made to this data.
+            _ds = ds
             cn.Close()
             cn.Dispose()
             ' Setting DataSource raises DataSourceChanged, which reads saved widths and settings
@@ -70,6 +72,7 @@ Public Class MHGridView
                 Columns(c).DefaultCellStyle.WrapMode = DataGridViewTriState.True
             Next
         Catch ex As Exception
+            cn.Dispose()
             MessageBox.Show(ex.Message, "Fehler: ", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End Try
 
@@ -149,7 +152,7 @@ Public Class MHGridView
                     bFilter = 0
                     bS.Filter = ""
                     For Each c As DataGridViewColumn In Me.Columns
-                        c.HeaderCell = Nothing
+                        c.HeaderCell = New DataGridViewColumnHeaderCell With {.Value = c.HeaderCell.Value}
                     Next
                 Case 1
                     bFilter = 1

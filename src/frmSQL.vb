@@ -1,3 +1,5 @@
+Imports System.Text.RegularExpressions
+
 Public Class frmSQL
 
     Private Sub c2Excel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles c2Excel.Click
@@ -8,17 +10,27 @@ Public Class frmSQL
     Private Sub cRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cRun.Click
         Dim szSQL As String
         Dim szFilter As String
+        Dim szRest As String
 
         szSQL = Me.tSQL.Text
-        'Sicherstellen das keiner in der Datenbank rummurxt
+        'Sicherstellen das keiner in der Datenbank rummurxt: nur eine einzelne Abfrage, select ohne into
         szFilter = "#" & Now.Year & "-" & Now.Month & "-" & Now.Day & "#"
         If szSQL.Length > 0 Then
-            szSQL = szSQL.ToLower
-            szSQL = szSQL.Replace("update", "")
-            szSQL = szSQL.Replace("delete", "")
-            szSQL = szSQL.Replace("drop", "")
-            szSQL = szSQL & " where fDate1 >= " & szFilter
-            Call gridSQL.FillGrid(szSQL, "dummy", 5000)
+            szRest = Regex.Replace(szSQL, "'[^']*'|""[^""]*""", "''")
+            If Not Regex.IsMatch(szRest, "^\s*select\b[^;]*$", RegexOptions.IgnoreCase) OrElse Regex.IsMatch(szRest, "\binto\b", RegexOptions.IgnoreCase) Then
+                MessageBox.Show("Es sind nur Abfragen (select) erlaubt.", sApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
+                Exit Sub
+            End If
+            ' Die Einschränkung auf heute steht vor group by und order by, eine eigene Bedingung
+            ' des Anwenders kommt mit and dazu.
+            szRest = Regex.Match(szSQL, "\s(group|order)\s+by\s.*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Value
+            szSQL = szSQL.Substring(0, szSQL.Length - szRest.Length)
+            If Regex.IsMatch(szSQL, "\swhere\s", RegexOptions.IgnoreCase) Then
+                szSQL = New Regex("\swhere\s", RegexOptions.IgnoreCase).Replace(szSQL, " where fDate1 >= " & szFilter & " and (", 1) & ")"
+            Else
+                szSQL = szSQL & " where fDate1 >= " & szFilter
+            End If
+            Call gridSQL.FillGrid(szSQL & szRest, "dummy", 5000)
         End If
     End Sub
 

@@ -121,6 +121,35 @@ Public Class ListTests
            End Sub)
     End Sub
 
+    ' Rule: without the filter the list has plain headers with their titles again, and a header
+    ' click sorts by them; rows removed from the list come back with dscancel.
+    <Fact>
+    Public Sub FilterOffKeepsTheHeadersAndCancelBringsRowsBack()
+        Ui(Sub()
+               Dim main As frmMain = StartOnHardware()
+               With main.gridMain
+                   Dim header As DataGridViewColumn = .Columns("Hostname")
+                   .Filter(1)
+                   Assert.IsType(Of DataGridViewAutoFilter.DataGridViewAutoFilterColumnHeaderCell)(header.HeaderCell)
+                   .Filter(0)
+                   Assert.IsType(Of DataGridViewColumnHeaderCell)(header.HeaderCell)
+                   For Each first As String In {"SRV01", "PC01"}
+                       GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(main.gridMain, {New DataGridViewCellMouseEventArgs(header.Index, -1, 5, 5, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))})
+                       Assert.Equal(first, .Rows(0).Cells("Hostname").Value)
+                   Next
+                   SelectRow(main, "Hostname", "PC01")
+                   Using d As New Dialogs
+                       d.Click("Yes")
+                       .rowsDelete()
+                   End Using
+                   Assert.Equal(1, .RowCount)
+                   .dscancel()
+                   Assert.Equal(2, .RowCount)
+               End With
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' Job: the memo preview follows the selected record.
     <Fact>
     Public Sub MemoPreviewShowsTheSelectedRecordsMemo()

@@ -192,6 +192,37 @@ Public Class ToolTests
            End Sub)
     End Sub
 
+    ' Rule: the SQL window runs single queries only, and keeps the query's own condition and order
+    ' beside today's limit; a query that fails is reported, also as the window's first.
+    <Fact>
+    Public Sub SqlWindowRunsOnlyQueriesWithTheirOwnClauses()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               For Each subject As String In {"Tag B", "Tag A", "Alt"}
+                   execSQL("insert into tTickets (fSubject, fDate1) values ('" & subject & "', '" & Now.AddDays(If(subject = "Alt", -2, 0)) & "')", "")
+               Next
+               main.mnuShowSQL.PerformClick()
+               Dim f As frmSQL = Open(Of frmSQL)()
+               Dim run = Function(sql As String) As List(Of String)
+                             Using d As New Dialogs
+                                 f.tSQL.Text = sql
+                                 f.cRun.PerformClick()
+                                 Pump()
+                                 Return d.Texts
+                             End Using
+                         End Function
+               Assert.Contains("no such column", run("select nix from tTickets").Single)
+               Assert.Empty(run("select fSubject from tTickets where fSubject like 'Tag%' or fSubject = 'Alt' order by fSubject"))
+               Assert.Equal("Tag A,Tag B", String.Join(",", f.gridSQL.bS.Cast(Of DataRowView).Select(Function(r) r(0))))
+               For Each statement As String In {"insert into tTickets (fSubject) values ('Neu')", "upupdatedate tTickets set fSubject = 'x'", "select * into tKopie from tTickets"}
+                   Assert.Contains("Es sind nur Abfragen (select) erlaubt.", run(statement).Single)
+               Next
+               Assert.Equal("Alt,Tag A,Tag B", String.Join(",", getDataTable("select fSubject from tTickets order by fSubject").Rows.Cast(Of DataRow).Select(Function(r) r(0))))
+               f.Close()
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' Job: the daily log lists tickets and documentation changed between two dates, each alone
     ' and together, and copies the detailed list to the clipboard.
     <Fact>
