@@ -123,8 +123,12 @@ Public Class MHText
     End Sub
     'OnKeyDown-Funktion schreiben
     Sub OnKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs)
-        If e.KeyCode = Keys.F1 Then
+        ' While read-only F1 inserts no stamp, and Delete, which raises no key press, is dropped.
+        If e.KeyCode = Keys.F1 And Not IsReadOnly Then
             UserandDate()
+        End If
+        If e.KeyCode = Keys.Delete And IsReadOnly Then
+            e.Handled = True
         End If
     End Sub
     'Tasteneingaben abfangen, wenn ReadOnly aktiv.
@@ -136,6 +140,7 @@ Public Class MHText
             e.Handled = True
 
         End If
+        MyBase.OnKeyPress(e)
     End Sub
 
     Public Sub OnTextChanged(ByVal sender As Object, ByVal e As EventArgs)
@@ -160,8 +165,8 @@ Public Class MHText
                 mnuCopy.Enabled = True
             End If
         End If
-        ' This runs for every mouse button and only ever disables. Clearing read-only later does
-        ' not re-enable these entries here.
+        ' This runs for every mouse button. Once read-only is cleared, the inserting entries are
+        ' enabled again; Undo waits for the next TextChanged.
         If IsReadOnly = True Then
             mnuDateTime.Enabled = False
             mnuOLKontakt.Enabled = False
@@ -172,7 +177,17 @@ Public Class MHText
             mnuDel.Enabled = False
             mnuCut.Enabled = False
             mnuTime.Enabled = False
+            mnuClear.Enabled = False
+        Else
+            mnuDateTime.Enabled = True
+            mnuOLKontakt.Enabled = True
+            mnuUserName.Enabled = True
+            mnuPaste.Enabled = True
+            mnuDate.Enabled = True
+            mnuTime.Enabled = True
+            mnuClear.Enabled = True
         End If
+        MyBase.OnMouseDown(e)
     End Sub
 
     ''' <summary>

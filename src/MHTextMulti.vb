@@ -101,23 +101,24 @@ Public Class MHTextMulti
     ''' instead of an image.
     ''' </summary>
     Public Sub setIcon()
+        butAuswahl.Text = ""
         butAuswahl.BackColor = Color.Transparent
         butAuswahl.FlatAppearance.MouseOverBackColor = Color.Transparent
         butAuswahl.Cursor = Cursors.Hand
 
         Select Case _sFolderTyp
             Case "Dateiauswahl"
-                My.Resources._file.SetPixel(10, 10, Color.Transparent)
                 butAuswahl.Image = My.Resources._file
+                CType(butAuswahl.Image, Bitmap).SetPixel(10, 10, Color.Transparent)
             Case "Ordnerauswahl"
-                My.Resources._folder.SetPixel(10, 10, Color.Transparent)
                 butAuswahl.Image = My.Resources._folder
+                CType(butAuswahl.Image, Bitmap).SetPixel(10, 10, Color.Transparent)
             Case "Email"
-                My.Resources._mail.SetPixel(10, 10, Color.Transparent)
                 butAuswahl.Image = My.Resources._mail
+                CType(butAuswahl.Image, Bitmap).SetPixel(10, 10, Color.Transparent)
             Case "Link"
-                My.Resources._download.SetPixel(10, 10, Color.Transparent)
                 butAuswahl.Image = My.Resources._download
+                CType(butAuswahl.Image, Bitmap).SetPixel(10, 10, Color.Transparent)
             Case "Kategorie"
                 butAuswahl.BackColor = SystemColors.ControlLight
                 butAuswahl.FlatAppearance.MouseOverBackColor = SystemColors.ControlLight
@@ -173,6 +174,7 @@ Public Class MHTextMulti
                             Me.Text = .FileName
                         End If
                     End With
+                    dialog.Dispose()
                 Case "Ordnerauswahl"
                     Dim dialog = New FolderBrowserDialog()
                     ' Starts the folder dialog at the path already in the box.
@@ -185,6 +187,7 @@ Public Class MHTextMulti
                             End If
                         End If
                     End With
+                    dialog.Dispose()
                 Case "Email"
                     ' The only check is for an "@". Anything else shows a message and opens no
                     ' mail draft.
@@ -215,15 +218,25 @@ Public Class MHTextMulti
     End Sub
 
     ''' <summary>
-    ''' Read-only is enforced only by dropping typed characters. TextBox.ReadOnly stays off, so the
-    ''' text can still be selected. The base method is not called, so KeyPress subscribers are never
-    ''' notified.
+    ''' Read-only is enforced by dropping typed characters and the Delete key. TextBox.ReadOnly
+    ''' stays off, so the text can still be selected.
     ''' </summary>
     Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
 
         If Me.IsReadOnly = True Then
             e.Handled = True
         End If
+        MyBase.OnKeyPress(e)
+
+    End Sub
+
+    Protected Overrides Sub OnKeyDown(ByVal e As KeyEventArgs)
+
+        ' Delete raises no key press.
+        If Me.IsReadOnly = True And e.KeyCode = Keys.Delete Then
+            e.Handled = True
+        End If
+        MyBase.OnKeyDown(e)
 
     End Sub
 
@@ -234,8 +247,7 @@ Public Class MHTextMulti
     End Sub
 
     ''' <summary>
-    ''' The item state is set on each mouse down, before the menu opens. The base method is not
-    ''' called, so MouseDown subscribers are not notified.
+    ''' The item state is set on each mouse down, before the menu opens.
     ''' </summary>
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
 
@@ -253,13 +265,17 @@ Public Class MHTextMulti
             End If
         End If
 
-        ' Runs after the length check, so read-only overrides any items enabled above.
+        ' Runs after the length check, so read-only overrides any items enabled above. Once it is
+        ' cleared, Paste is enabled again; Undo waits for the next TextChanged.
         If Me.IsReadOnly = True Then
             mnuUndo.Enabled = False
             mnuPaste.Enabled = False
             mnuDel.Enabled = False
             mnuCut.Enabled = False
+        Else
+            mnuPaste.Enabled = True
         End If
+        MyBase.OnMouseDown(e)
 
     End Sub
 

@@ -22,6 +22,45 @@ Public Class StartTests
            End Sub)
     End Sub
 
+    ' Rule: a read-only field, such as the database path at the login, keeps its text: F1 adds no
+    ' stamp, Delete takes nothing away, its menu offers no clearing. Key presses and clicks still
+    ' reach the handlers of the form, and a file field offers Paste again once it may be edited.
+    <Fact>
+    Public Sub ReadOnlyFieldsKeepTheirText()
+        Ui(Sub()
+               NewDatabase()
+               saveRegKey("sqldefaultdatabase", sDatabase)
+               Dim login As New frmLogin
+               login.Show()
+               Dim host As New Form
+               Dim file As New MHTextMulti With {.Text = "c:\tools\konsole.exe", .Text_ReadOnly = True}
+               host.Controls.Add(file)
+               host.Show()
+               For Each field As TextBox In {login.tDB, file}
+                   Dim text As String = field.Text
+                   Dim pressed As Boolean = False, clicked As Boolean = False
+                   AddHandler field.KeyPress, Sub() pressed = True
+                   AddHandler field.MouseDown, Sub() clicked = True
+                   field.SelectAll()
+                   For Each key As Keys In {Keys.F1, Keys.Delete}
+                       GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(field, {Message.Create(field.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+                   Next
+                   ServiceTests.Raise(field, "OnKeyPress", New KeyPressEventArgs("x"c))
+                   ServiceTests.Raise(field, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+                   Assert.Equal(text, field.Text)
+                   Assert.True(pressed)
+                   Assert.True(clicked)
+               Next
+               Assert.False(login.tDB.mnuClear.Enabled)
+               Assert.False(file.mnuPaste.Enabled)
+               file.Text_ReadOnly = False
+               ServiceTests.Raise(file, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
+               Assert.True(file.mnuPaste.Enabled)
+               host.Dispose()
+               login.Dispose()
+           End Sub)
+    End Sub
+
     ' Rule: Beenden lists the opened database once, first, in recent.txt.
     <Fact>
     Public Sub BeendenListsTheDatabaseInRecentFiles()
