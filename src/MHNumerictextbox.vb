@@ -50,14 +50,19 @@ Partial Class MHNumerictextbox
                     System.Windows.Forms.KeyPressEventArgs)
 
         Select Case Asc(e.KeyChar)
-            ' The key is not yet inserted here. Spaces are stripped from the existing text, and
-            ' the key is then added by the box. Enter (13) falls outside these ranges and is
-            ' dropped.
+            ' The key is not yet inserted here. Spaces are stripped from the existing text, the
+            ' caret is put back behind the same characters, and the key is then added by the box.
+            ' Enter (13) falls outside these ranges and is dropped.
             Case 48 To 57, 44, 45, 32, 1 To 12     '0-9, Komma, Minus, Leerzeichen, Steuerzeichen (z.B. backspace)
-                Me.Text = validString(MyBase.Text)
+                If MyBase.Text.Contains(" ") Then
+                    Dim iPos As Integer = validString(MyBase.Text.Substring(0, SelectionStart)).Length
+                    Me.Text = validString(MyBase.Text)
+                    SelectionStart = iPos
+                End If
             Case Else
                 e.Handled = True
         End Select
+        MyBase.OnKeyPress(e)
 
     End Sub
 
@@ -67,10 +72,9 @@ Partial Class MHNumerictextbox
         On Error Resume Next
 
         If MyBase.Text.Length > 0 Then
-            Dim _dblValue As Decimal = CDec(MyBase.Text)
             ' Formats with the current culture. For example, "1234,5" with Kommastellen 2 becomes
             ' "1.234,50" under German settings.
-            Me.Text = _dblValue.ToString("n" & CStr(_intKommastellen))
+            Me.Text = CDec(MyBase.Text).ToString("n" & CStr(_intKommastellen))
         End If
 
     End Sub
@@ -80,8 +84,7 @@ Partial Class MHNumerictextbox
         On Error Resume Next
 
         If MyBase.Text.Length > 0 Then
-            Dim _dblValue As Decimal = CDec(MyBase.Text)
-            Me.Text = _dblValue.ToString("n" & CStr(_intKommastellen))
+            Me.Text = CDec(MyBase.Text).ToString("n" & CStr(_intKommastellen))
         End If
 
     End Sub
@@ -106,9 +109,9 @@ Partial Class MHNumerictextbox
         End Get
         Set(ByVal value As Integer)
             _intKommastellen = value
-            ' There is no error trap here, so the text must parse as a number when this is set.
-            ' The constructor's "0" satisfies that.
-            Me.Text = CDec(Me.Text).ToString("n" & _intKommastellen)
+            ' Text that is no number, such as an empty box, stays as it is.
+            Dim dValue As Decimal
+            If Decimal.TryParse(Me.Text, dValue) Then Me.Text = dValue.ToString("n" & _intKommastellen)
 
         End Set
     End Property

@@ -193,6 +193,7 @@ Class StringEditor : Inherits UITypeEditor
             If myForm.ShowDialog = DialogResult.OK Then
                 value = myForm.tPass.Text
             End If
+            myForm.Dispose()
         End If
         Return value
     End Function
@@ -245,12 +246,16 @@ Public Class CPropertyThree : Inherits UITypeEditor
 
             Dim i As Integer
 
+            ' The checks of an earlier edit are cleared first; a letter without an item is skipped.
+            For Integer1 As Integer = 0 To lstConditions.Items.Count - 1
+                lstConditions.SetItemChecked(Integer1, False)
+            Next
             For Integer1 As Integer = 0 To value.ToString.Length - 1
 
                 i = lstConditions.FindStringExact( _
                         value.ToString.Substring(Integer1, 1))
 
-                lstConditions.SetItemChecked(i, True)
+                If i >= 0 Then lstConditions.SetItemChecked(i, True)
 
             Next
 
@@ -310,6 +315,7 @@ Public Class CPropertyFour : Inherits UITypeEditor
         Else
             ' do nothing
         End If
+        OpenFileDialog1.Dispose()
 
     End Function
 End Class
@@ -500,7 +506,8 @@ Public Class MHDatePicker
             contextmenu1.MenuItems.Add(menu2)
             AddHandler menu1.Click, AddressOf mnuI1_Click
             AddHandler menu2.Click, AddressOf mnuI2_Click
-            ' Make the shortcut menu visible.
+            ' Make the shortcut menu visible. The menu of the last click goes.
+            If Me.ContextMenu IsNot Nothing Then Me.ContextMenu.Dispose()
             Me.ContextMenu = contextmenu1
         End If
         MyBase.OnMouseDown(e)
@@ -546,11 +553,13 @@ Public Class MHDatePicker
         End If
         ' If the clear flag is still set, this assignment clears instead and resets the flag.
         Value = MyBase.Value
+        MyBase.OnValueChanged(eventargs)
 
     End Sub
 
     Protected Overrides Sub OnEnter(ByVal e As System.EventArgs)
         BackColor = Color.LightSteelBlue
+        MyBase.OnEnter(e)
     End Sub
 
 

@@ -209,6 +209,7 @@ Public Class EditorTests
 
     ' Job: a date is entered in the editor as a user does it: a click on the arrow opens the
     ' calendar, a click on the day and an arrow key change it; it is saved and shown on reopening.
+    ' The field's own handlers hear of the focus and the new date.
     <Fact>
     Public Sub TicketDateIsEnteredByMouseAndKeysAndShownOnReopening()
         Ui(Sub()
@@ -218,10 +219,16 @@ Public Class EditorTests
                Dim ed As frmTicket = Editor("frmTicket")
                ed.tSubject.Text = "Termin"
                Pump()
+               Dim focused As Boolean = False, changed As Boolean = False
+               AddHandler ed.dEnde.Enter, Sub() focused = True
+               AddHandler ed.dEnde.ValueChanged, Sub() changed = True
+               ServiceTests.Raise(ed.dEnde, "OnEnter", EventArgs.Empty)
                ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                ServiceTests.Raise(ed.dEnde, "OnKeyDown", New KeyEventArgs(Keys.Up))
                Dim entered As Date = ed.dEnde.Value
                Assert.NotEqual(Now.Date, entered)
+               Assert.True(focused)
+               Assert.True(changed)
                Dim dropped As Boolean = False
                AddHandler ed.dEnde.DropDown, Sub() dropped = True
                ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, ed.dEnde.Width - 5, 5, 0))
@@ -257,6 +264,35 @@ Public Class EditorTests
                Assert.Equal(Now.Date, ed.dEnde.Value)
                Assert.True(redrawn)
                Press(ed, "tbClose", "No")
+               CloseMain()
+           End Sub)
+    End Sub
+
+    ' Rule: the licence count of a software keeps what is typed: a digit typed after a space goes
+    ' where it was typed, text that is no number is not turned into 0, and the field's key presses
+    ' reach the form's handlers.
+    <Fact>
+    Public Sub SoftwareCountKeepsWhatIsTyped()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               main.tbSoftware.PerformClick()
+               main.tbNew.PerformClick()
+               Dim count As MHNumerictextbox = CType(Editor("frmSoftware"), frmSoftware).nAnzahl
+               Dim pressed As Boolean = False
+               AddHandler count.KeyPress, Sub() pressed = True
+               count.Text = "1 23"
+               count.SelectionStart = 2
+               ServiceTests.Raise(count, "OnKeyPress", New KeyPressEventArgs("5"c))
+               Assert.Equal("123", count.Text)
+               Assert.Equal(1, count.SelectionStart)
+               Assert.True(pressed)
+               count.Text = "-"
+               ServiceTests.Raise(count, "OnValidating", New System.ComponentModel.CancelEventArgs)
+               Assert.Equal("-", count.Text)
+               count.Text = ""
+               count.Kommastellen = 2
+               Assert.Equal("", count.Text)
+               Press(Editor("frmSoftware"), "tbClose", "No")
                CloseMain()
            End Sub)
     End Sub
