@@ -43,12 +43,14 @@ Public Class frmLogin
     End Sub
 
     Public Sub VersionsCheck()
-        Dim appV As String
+        Dim appV As Version = My.Application.Info.Version
+        Dim dbV As Version = Nothing
         Try
-            DbVersion = Replace(getStammInfo("Database"), ".", "")
-            appV = Replace(My.Application.Info.Version.ToString, ".", "")
+            ' Compared part by part; a missing or unreadable version counts as older.
+            DbVersion = getStammInfo("Database")
+            Version.TryParse(DbVersion, dbV)
 
-            If DbVersion < appV Then
+            If appV.CompareTo(dbV) > 0 Then
                 If MessageBox.Show("Die Datenbank ist nicht mehr aktuell." & LineBreak(2) & "Soll ein Datenbankupdate ausgeführt werden?" & vbNewLine & "Vergewissern Sie sich, dass sie eine Sicherungskopie der Datenbank besitzen.", sApp, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.Yes Then
                     Dim x As New frmDBUpdate
                     x.DBUpdate()
@@ -57,7 +59,7 @@ Public Class frmLogin
                 End If
             End If
 
-            If appV < DbVersion Then
+            If appV.CompareTo(dbV) < 0 Then
                 MessageBox.Show("Das Programm ist nicht mehr aktuell." & vbNewLine & "Bitte erneuern Sie Ihr Programm.", sApp, MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Me.Close()
             End If
@@ -78,7 +80,7 @@ Public Class frmLogin
                 Case Keys.Escape
                     Me.Close()
                 Case Keys.Enter
-                    If tDB.Text <> "Datenbank wählen..." Or tPass.Visible = False Then
+                    If tDB.Text <> "Datenbank wählen..." And tPass.Visible = True Then
                         login()
                     End If
             End Select

@@ -16,7 +16,7 @@ Public Class frmRemote
         Dim sFrage As String
         Try
             posFormSave(Me, Me.WindowState)
-            ' Once saveDS has run, closing asks nothing further.
+            ' Closing asks when the fields differ from the last load or save.
             If bolSpeichern = False Then
                 If sUpdate <> checkIFSave(Me.TabControl1) Then
                     sFrage = "Möchten Sie die Änderungen speichern?"
@@ -92,9 +92,10 @@ Public Class frmRemote
     End Sub
     Public Sub saveDS()
         Try
-            ' The returned id replaces lngid, so later saves use that id.
+            ' The returned id replaces lngid, so later saves use that id. A failed save throws, so
+            ' the fields stay unsaved for the closing question.
             lngid = save_data(lngid, tblRemotes, Me.TabControl1, 0, "")
-            bolSpeichern = True
+            sUpdate = checkIFSave(Me.TabControl1)
         Catch ex As Exception
             errLog(ex.ToString)
         End Try

@@ -155,6 +155,9 @@ Module modData
         Catch ex As Exception
             Con1.Dispose()
             errLog(ex.ToString)
+            ' The caller must not go on as if the record were stored.
+            MessageBox.Show("Der Datensatz wurde nicht gespeichert." & vbNewLine & ex.Message, sApp, MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Function
     Public Function checkIFSave(ByVal Ctrl As Control) As String
@@ -241,6 +244,7 @@ Module modData
             iColCount = dt.Columns.Count
             Return dt
         Catch ex As Exception
+            Con1.Dispose()
             errLog(ex.ToString)
         End Try
         Return rt
@@ -288,8 +292,11 @@ Module modData
         Try
             Con1.Open()
             Dim ret As Integer
-            Dim cmd = New OleDbCommand(sSQL & "SELECT scope_identity()", Con1)
+            Dim cmd = New OleDbCommand(sSQL, Con1)
             cmd.CommandTimeout = 60
+            cmd.ExecuteNonQuery()
+            ' Jet runs one statement per command; the new ID comes from the same connection.
+            cmd.CommandText = "select @@IDENTITY"
             ret = cmd.ExecuteScalar
             cmd.Dispose()
             Con1.Close()

@@ -108,6 +108,24 @@ Public Class DatabaseTests
            End Sub)
     End Sub
 
+    ' Rule: versions are compared part by part, so a database with a two-digit part where the
+    ' program has one digit is newer: the program is outdated, and no update is offered.
+    <Fact>
+    Public Sub NewerDatabaseReportsTheProgramOutdated()
+        Ui(Sub()
+               NewDatabase()
+               Dim v As Version = Global.ITManager.My.MyProject.Application.Info.Version
+               mhs.saveData2DB("Database", New Version(v.Major, v.Minor, v.Build + 10, v.Revision).ToString)
+               Using d As New Dialogs
+                   Dim login As New frmLogin
+                   login.VersionsCheck()
+                   Pump()
+                   login.Dispose()
+                   Assert.Contains("Das Programm ist nicht mehr aktuell.", d.Texts.Single)
+               End Using
+           End Sub)
+    End Sub
+
     <Fact>
     Public Sub UpdateFromTheLoginLinkListsWhatItAdds()
         Ui(Sub()

@@ -444,6 +444,41 @@ Public Class ToolTests
            End Sub)
     End Sub
 
+    ' Rule: after a save, the remote parameters ask again on closing once they are changed; a save
+    ' that the database refuses is reported, and closing then asks too.
+    <Fact>
+    Public Sub RemoteParametersAskAfterASaveAndWhenNotStored()
+        Ui(Sub()
+               Dim main As frmMain = StartMain(NewDatabase())
+               execSQL("insert into tRemote (fName, fModul) values ('Konsole', 'Hardware')", "")
+               main.mnuRemotes.PerformClick()
+               main.tbEdit.PerformClick()
+               Dim r As frmRemote = Open(Of frmRemote)()
+               r.tName.Text = "Shell"
+               r.tbSave.PerformClick()
+               Assert.Equal("Shell", get_RetVal(1, "tRemote", "fName"))
+               r.tName.Text = "Bash"
+               Using d As New Dialogs
+                   d.Click("Cancel")
+                   r.tbClose.PerformClick()
+                   Pump()
+                   Assert.Contains("Möchten Sie die Änderungen speichern?", d.Texts.Single)
+               End Using
+               Assert.False(r.IsDisposed)
+               execSQL("create trigger gesperrt before update on tRemote begin select raise(abort, 'gesperrt'); end", "")
+               Using d As New Dialogs
+                   d.Click("OK").Click("No")
+                   r.tbCloseSave.PerformClick()
+                   Pump()
+                   Assert.Contains(d.Texts, Function(t) t.Contains("Der Datensatz wurde nicht gespeichert."))
+                   Assert.Contains(d.Texts, Function(t) t.Contains("Möchten Sie die Änderungen speichern?"))
+               End Using
+               Assert.True(r.IsDisposed)
+               Assert.Equal("Shell", get_RetVal(1, "tRemote", "fName"))
+               CloseMain()
+           End Sub)
+    End Sub
+
     ' Job: the about window, from the Help menu and from the version in the status bar.
     <Fact>
     Public Sub AboutWindowOpensFromMenuAndStatusBar()
