@@ -33,8 +33,9 @@ Public Class clsOnlineUpdate
             rowView = bindingSource.Current
             _sLink = rowView("link").ToString
             _sWebRevision = rowView("revision").ToString
-            Dim iWebVersion As Integer = Replace(_sWebRevision, ".", "")
-            Dim iLocalVersion As Integer = Replace(My.Application.Info.Version.ToString, ".", "")
+            ' Compared part by part, so 2.10 is higher than 2.9.
+            Dim iWebVersion As New Version(_sWebRevision)
+            Dim iLocalVersion As Version = My.Application.Info.Version
             If iWebVersion > iLocalVersion Then
                 bUpdateAvailable = True
             End If

@@ -251,10 +251,9 @@ Public Class frmPrintAllDoku
                         rPass = Me.rptPass
                     End If
                     ' Decryption only changes the in-memory rows, so the report prints plain text
-                    ' without the database being written. A DBNull fPass makes CStr throw, and the
-                    ' Catch ends this module.
+                    ' without the database being written. An empty fPass stays empty.
                     For Each row As DataRow In dtPass.Rows
-                        row("fPass") = Decrypt(CStr(row("fPass")))
+                        row("fPass") = Decrypt(getDBText(row("fPass")))
                     Next
                     dtPass.EndInit()
                     rPass.RegisterData(dtPass, sTable)
@@ -275,6 +274,7 @@ Public Class frmPrintAllDoku
             con.Dispose()
 
         Catch ex As Exception
+            If con IsNot Nothing Then con.Dispose()
             errLog(ex.ToString)
         End Try
 

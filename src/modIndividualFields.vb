@@ -114,10 +114,10 @@ Module modIndividualFields
                                     .Location = New Point(150, 6)
                                 Else
                                     .Location = New Point(150, yint)
-                                    ' An 80 px high box takes an extra 60 px, so the next row
-                                    ' starts 87 px lower instead of 27.
-                                    yint += 60
                                 End If
+                                ' An 80 px high box takes an extra 60 px, so the next row
+                                ' starts 87 px lower instead of 27.
+                                yint += 60
                             End With
                         Case "file", "folder", "mail", "link", "Kategorie"
                             f(icount) = New MHTextMulti

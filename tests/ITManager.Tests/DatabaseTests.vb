@@ -225,6 +225,8 @@ Public Class DatabaseTests
                loadSearchControls(0, tp)
                Assert.Equal("Feld Textbox (Mehrzeilig)", tp.Controls(0).Text)
                Assert.Equal((types.Length - 1) * 2, tp.Controls.Count)
+               ' the second row begins below the first row's multi-line box
+               Assert.InRange(tp.Controls(3).Top, tp.Controls(1).Bottom, Integer.MaxValue)
            End Sub)
     End Sub
 

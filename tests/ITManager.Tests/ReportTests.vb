@@ -64,6 +64,7 @@ Public Class ReportTests
                execSQL("insert into tTickets (fSubject, fStatus, fArchiv) values ('Drucker defekt', 'offen', 0)")
                execSQL("insert into tTickets (fSubject, fStatus, fArchiv) values ('Altes Ticket', 'erledigt', -1)")
                execSQL("insert into tPass (fSubject, fPass, fArchiv) values ('Router', '" & encrypt("Geheim42") & "', 0)")
+               execSQL("insert into tPass (fSubject, fArchiv) values ('Drucker ohne Kennwort', 0)")
                execSQL("insert into tDokumentation (fSubject, fArchiv, fMemo) values ('Datensicherung', 0, '{\rtf1\ansi B\''e4nder wechseln\par}')")
                execSQL("insert into tSoftware (fProdukt, fHersteller, fArchiv) values ('Office', 'Microsoft', 0)")
                execSQL("insert into tRevision (fPID, fRevision) values (1, '2016 SP2')")

@@ -102,13 +102,14 @@ Public Class ServiceTests
     End Sub
 
     ' Job: online update check (Hilfe menu): a higher revision in update.xml is offered with its
-    ' link, the same one is reported current, and a site that does not answer is warned about.
+    ' link (also one with fewer parts), the same one is reported current, and a site that does not
+    ' answer is warned about.
     <Fact>
     Public Sub OnlineUpdateOffersANewerVersion()
         Ui(Sub()
                Dim main As frmMain = StartMain(NewDatabase())
                Dim v As Version = Global.ITManager.My.MyProject.Application.Info.Version
-               Dim newer As String = New Version(v.Major, v.Minor, v.Build + 1, v.Revision).ToString
+               Dim newer As String = New Version(v.Major + 1, 0).ToString
                Using site = SupportSite(newer), d As New Dialogs
                    Dim f As frmOnlineUpdate = OnlineUpdate(main)
                    Assert.Equal("Die neue Version " & newer & " ist vorhanden.", f.lUpdate.Text)
