@@ -44,9 +44,9 @@ Public Class MHFileBrowser
         Try
             Dim sFile As String = wbFileBrowser.Url.LocalPath
             Dim sNew As String = ""
-            ' Up is skipped when the drive root of the shown path equals sAdress as text. For
-            ' example, sAdress "c:\" and path "c:\Temp" give root "c:\", so nothing is navigated.
-            If Directory.GetDirectoryRoot(sFile).ToString = sAdress.ToString Then
+            ' Up is skipped when the shown path is the loaded folder, so it never leaves that folder.
+            ' For example, sAdress "c:\Docs" and path "c:\Docs\Sub" navigate to "c:\Docs".
+            If String.Compare(sFile.TrimEnd("\"c), sAdress.TrimEnd("\"c), True) = 0 Then
             Else
                 sNew = Directory.GetParent(sFile).ToString
                 wbFileBrowser.Navigate(sNew)

@@ -10,9 +10,11 @@ Imports System.Data.OleDb
 Public Class clsLabel
     Inherits Label
 
+    Private ReadOnly fntTitel As New Font("Arial", 12, FontStyle.Bold)
+
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
         Label_Gradient(Me, e, 10, 15, Me.Text, _
-       New Font("Arial", 12, FontStyle.Bold), Brushes.White)
+       fntTitel, Brushes.White)
     End Sub
     Private Sub Label_Gradient(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.PaintEventArgs, _

@@ -27,9 +27,9 @@ Partial Public Class frmMain
                 .ShowDialog()
                 If loginState Then
                 Else
-                    ' Close does not leave this method, so the steps below still run after a
-                    ' failed login.
+                    ' Close does not leave this method; without a login nothing below runs.
                     Me.Close()
+                    Exit Sub
                 End If
             End With
             tsDB.Text = "Datenbank: " & sDatabase

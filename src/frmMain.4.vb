@@ -19,9 +19,11 @@ Partial Public Class frmMain
                 Dim sValue As String
                 Dim sStatus As String
                 For Each oRow As DataGridViewRow In gridMain.Rows
-                    sValue = oRow.Cells("Ende").Value
-                    sStatus = oRow.Cells("Status").Value
-                    Dim testdate As DateTime = Date.Parse(sValue)
+                    sValue = Convert.ToString(oRow.Cells("Ende").Value)
+                    sStatus = Convert.ToString(oRow.Cells("Status").Value)
+                    ' A missing end date counts as the empty date (01.01.0001) that the editor stores.
+                    Dim testdate As DateTime
+                    Date.TryParse(sValue, testdate)
                     Dim d1 As Date
                     d1 = testdate.Date
 
@@ -38,7 +40,7 @@ Partial Public Class frmMain
                 Next
             End If
         Catch ex As Exception
-
+            errLog(ex.ToString())
         End Try
     End Sub
 

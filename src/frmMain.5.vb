@@ -310,6 +310,7 @@ Partial Public Class frmMain
                 .StartInfo.Arguments = prmArg
                 .Start()
             End With
+            prmFenster.Dispose()
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -350,6 +351,8 @@ Partial Public Class frmMain
             ' GetDirectoryEntry, which queries the directory again for each property.
             domaine.PropertyNamesOnly = True
             domaine.PropertiesToLoad.Add("name")
+            ' Paged, so that the server's size limit does not cut the result short.
+            domaine.PageSize = 1000
 
             Dim i As Integer = 0
             Dim rUsers As SearchResultCollection = domaine.FindAll
@@ -450,6 +453,8 @@ Partial Public Class frmMain
             domaine.Filter = Me.FormFilter("computer", "*")
             domaine.PropertyNamesOnly = True
             domaine.PropertiesToLoad.Add("name")
+            ' Paged, so that the server's size limit does not cut the result short.
+            domaine.PageSize = 1000
             Dim i As Integer = 0
             Dim rC As SearchResultCollection = domaine.FindAll
             For Each rC2 As SearchResult In rC

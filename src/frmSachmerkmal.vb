@@ -95,6 +95,7 @@ Public Class frmSachmerkmal
                     End If
                 End If
             End With
+            sForm.Dispose()
         Catch ex As Exception
             errLog(ex.ToString)
         End Try

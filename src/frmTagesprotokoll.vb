@@ -83,9 +83,13 @@ Public Class frmTagesprotokoll
         Try
             For Each row As DataGridViewRow In gridSQL.Rows
                 c += 1
-                ' Reads Geändert, Status and ID, which only the detailed query returns.
-                texti += Date.Parse(row.Cells("Geändert").Value).Date & Space(1) & row.Cells("Betreff").Value & vbCrLf
-                texti += "Status: " & row.Cells("Status").Value & " ID: " & row.Cells("ID").Value & vbCrLf
+                ' Geändert, Status and ID come only with the detailed query.
+                If gridSQL.Columns.Contains("ID") Then
+                    texti += Date.Parse(row.Cells("Geändert").Value).Date & Space(1) & row.Cells("Betreff").Value & vbCrLf
+                    texti += "Status: " & row.Cells("Status").Value & " ID: " & row.Cells("ID").Value & vbCrLf
+                Else
+                    texti += row.Cells("Betreff").Value & vbCrLf
+                End If
                 texti += "Computer/Anwender: " & row.Cells("Computer").Value & Space(1) & row.Cells("Anwender").Value & vbCrLf
                 ' Doku rows always have empty Software, so they never get this line.
                 If row.Cells("Software").Value.ToString.Length > 0 Then texti += "Software: " & row.Cells("Software").Value & vbCrLf

@@ -538,6 +538,7 @@ Module modSys
                 Else
                     xReturn = CInt(regKey.GetValue(sVal))
                 End If
+                regKey.Close()
             End If
 
             Return xReturn
@@ -800,7 +801,7 @@ Module modSys
             With h
                 .HelpNamespace = Application.StartupPath & "\IT-Manager.chm"
                 .SetHelpNavigator(c, hlpTyp)
-                .SetHelpKeyword(c, "Login")
+                .SetHelpKeyword(c, sKeyword)
             End With
             h = Nothing
 
@@ -935,6 +936,7 @@ Module modSys
 
                 End If
             End With
+            frmd.Dispose()
         Catch ex As Exception
             errLog(ex.ToString)
 
@@ -1041,9 +1043,11 @@ Module modSys
         'sVal = bezeichung, sKrit = Wert, 
         'dataType ist entweder unbekannt oder als integer anzugeben.
         Try
-            Dim regKey As Microsoft.Win32.RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
-            regKey = regKey.CreateSubKey(Application.ProductName & "\options")
+            Dim regSoftware As Microsoft.Win32.RegistryKey = Registry.CurrentUser.OpenSubKey("Software", True)
+            Dim regKey As Microsoft.Win32.RegistryKey = regSoftware.CreateSubKey(Application.ProductName & "\options")
             regKey.SetValue(sVal, sKrit)
+            regKey.Close()
+            regSoftware.Close()
 
         Catch ex As Exception
             errLog(Err.Description & vbTab & ex.ToString)
