@@ -88,6 +88,8 @@ Public Class MHText
         AddHandler Me.TextChanged, AddressOf Me.OnTextChanged
         AddHandler Me.KeyDown, AddressOf Me.OnKeyDown
         Me.ContextMenuStrip = rmenu
+        ' Mono's text box brings a menu of its own, which would be shown instead of this one.
+        Me.ContextMenu = Nothing
 
         ' Undo starts disabled and is only enabled by the first TextChanged.
         mnuUndo.Enabled = False

@@ -54,6 +54,8 @@ Public Class MHTextMulti
         AddHandler Me.TextChanged, AddressOf OnTextChanged 'für Button Rückgängig
 
         Me.ContextMenuStrip = rmenu
+        ' Mono's text box brings a menu of its own, which would be shown instead of this one.
+        Me.ContextMenu = Nothing
 
         mnuUndo.Enabled = False
 

@@ -23,8 +23,9 @@ Public Class StartTests
     End Sub
 
     ' Rule: a read-only field, such as the database path at the login, keeps its text: F1 adds no
-    ' stamp, Delete takes nothing away, its menu offers no clearing. Key presses and clicks still
-    ' reach the handlers of the form, and a file field offers Paste again once it may be edited.
+    ' stamp, Delete takes nothing away, its own menu opens on a right click and offers no clearing.
+    ' Key presses and clicks still reach the handlers of the form, and a file field offers Paste
+    ' again once it may be edited.
     <Fact>
     Public Sub ReadOnlyFieldsKeepTheirText()
         Ui(Sub()
@@ -36,6 +37,7 @@ Public Class StartTests
                Dim file As New MHTextMulti With {.Text = "c:\tools\konsole.exe", .Text_ReadOnly = True}
                host.Controls.Add(file)
                host.Show()
+               Dim send = Sub(field As TextBox, msg As Integer, wParam As IntPtr) GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(field, {Message.Create(field.Handle, msg, wParam, IntPtr.Zero)})
                For Each field As TextBox In {login.tDB, file}
                    Dim text As String = field.Text
                    Dim pressed As Boolean = False, clicked As Boolean = False
@@ -43,8 +45,13 @@ Public Class StartTests
                    AddHandler field.MouseDown, Sub() clicked = True
                    field.SelectAll()
                    For Each key As Keys In {Keys.F1, Keys.Delete}
-                       GetType(TextBox).GetMethod("WndProc", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(field, {Message.Create(field.Handle, &H100, New IntPtr(key), IntPtr.Zero)})
+                       send(field, &H100, New IntPtr(key))
                    Next
+                   ' Mono's own menu of a text box, which would take the right click, is gone
+                   Assert.Null(GetType(Control).GetField("context_menu", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(field))
+                   send(field, &H7B, field.Handle)
+                   Assert.True(field.ContextMenuStrip.Visible)
+                   field.ContextMenuStrip.Close()
                    ServiceTests.Raise(field, "OnKeyPress", New KeyPressEventArgs("x"c))
                    ServiceTests.Raise(field, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 5, 5, 0))
                    Assert.Equal(text, field.Text)
