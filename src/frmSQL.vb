@@ -10,14 +10,16 @@ Public Class frmSQL
     Private Sub cRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cRun.Click
         Dim szSQL As String
         Dim szFilter As String
+        Dim szCheck As String
         Dim szRest As String
 
         szSQL = Me.tSQL.Text
         'Sicherstellen das keiner in der Datenbank rummurxt: nur eine einzelne Abfrage, select ohne into
         szFilter = "#" & Now.Year & "-" & Now.Month & "-" & Now.Day & "#"
         If szSQL.Length > 0 Then
-            szRest = Regex.Replace(szSQL, "'[^']*'|""[^""]*""", "''")
-            If Not Regex.IsMatch(szRest, "^\s*select\b[^;]*$", RegexOptions.IgnoreCase) OrElse Regex.IsMatch(szRest, "\binto\b", RegexOptions.IgnoreCase) Then
+            ' Geprüft wird der Text ohne seine Zeichenketten.
+            szCheck = Regex.Replace(szSQL, "'[^']*'|""[^""]*""", "''")
+            If Not Regex.IsMatch(szCheck, "^\s*select\b[^;]*$", RegexOptions.IgnoreCase) OrElse Regex.IsMatch(szCheck, "\binto\b", RegexOptions.IgnoreCase) Then
                 MessageBox.Show("Es sind nur Abfragen (select) erlaubt.", sApp, MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 Exit Sub
             End If

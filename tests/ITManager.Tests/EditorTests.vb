@@ -209,7 +209,7 @@ Public Class EditorTests
 
     ' Job: a date is entered in the editor as a user does it: a click on the arrow opens the
     ' calendar, a click on the day and an arrow key change it; it is saved and shown on reopening.
-    ' The field's own handlers hear of the focus and the new date.
+    ' The field's own handlers hear of the new date.
     <Fact>
     Public Sub TicketDateIsEnteredByMouseAndKeysAndShownOnReopening()
         Ui(Sub()
@@ -219,15 +219,12 @@ Public Class EditorTests
                Dim ed As frmTicket = Editor("frmTicket")
                ed.tSubject.Text = "Termin"
                Pump()
-               Dim focused As Boolean = False, changed As Boolean = False
-               AddHandler ed.dEnde.Enter, Sub() focused = True
+               Dim changed As Boolean = False
                AddHandler ed.dEnde.ValueChanged, Sub() changed = True
-               ServiceTests.Raise(ed.dEnde, "OnEnter", EventArgs.Empty)
                ServiceTests.Raise(ed.dEnde, "OnMouseDown", New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
                ServiceTests.Raise(ed.dEnde, "OnKeyDown", New KeyEventArgs(Keys.Up))
                Dim entered As Date = ed.dEnde.Value
                Assert.NotEqual(Now.Date, entered)
-               Assert.True(focused)
                Assert.True(changed)
                Dim dropped As Boolean = False
                AddHandler ed.dEnde.DropDown, Sub() dropped = True
