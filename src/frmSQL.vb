@@ -27,8 +27,9 @@ Public Class frmSQL
             ' des Anwenders kommt mit and dazu.
             szRest = Regex.Match(szSQL, "\s(group|order)\s+by\s.*$", RegexOptions.IgnoreCase Or RegexOptions.Singleline).Value
             szSQL = szSQL.Substring(0, szSQL.Length - szRest.Length)
-            If Regex.IsMatch(szSQL, "\swhere\s", RegexOptions.IgnoreCase) Then
-                szSQL = New Regex("\swhere\s", RegexOptions.IgnoreCase).Replace(szSQL, " where fDate1 >= " & szFilter & " and (", 1) & ")"
+            Dim mWhere As Match = Regex.Match(szSQL, "\swhere\s", RegexOptions.IgnoreCase)
+            If mWhere.Success Then
+                szSQL = szSQL.Insert(mWhere.Index + mWhere.Length, "fDate1 >= " & szFilter & " and (") & ")"
             Else
                 szSQL = szSQL & " where fDate1 >= " & szFilter
             End If
