@@ -2,6 +2,11 @@
 
 Imports System.Windows.Forms
 Imports System.Drawing
+Imports System.Threading
+Imports System.Data.Odbc
+Imports ITManager.UserRegistry_Checker
+Imports System.Security.Cryptography
+Imports Microsoft.Win32
 
 #End Region
 
