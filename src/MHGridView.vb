@@ -9,7 +9,7 @@ Public Class MHGridView
     Private sSortColumn As String = ""
     Private sSortOrder As String = "asc"
     Private bFilter As Byte = 0
-    Private _iModumber As Integer
+    Private _iModNumber As Integer
     Private _sTable As String = ""
     Public bS As New BindingSource
     Private _dtAdpSQL As SqlDataAdapter
@@ -35,7 +35,7 @@ Public Class MHGridView
         Dim cn As Data.OleDb.OleDbConnection = Nothing
         Try
             _sTable = sTable
-            _iModumber = iModNumber
+            _iModNumber = iModNumber
             cn = New OleDbConnection(modData.getOLEDBConnString)
             If cn.State = ConnectionState.Closed Then
                 cn.Open()
@@ -50,7 +50,7 @@ Public Class MHGridView
             cn.Close()
             cn.Dispose()
             ' Setting DataSource raises DataSourceChanged, which reads saved widths and settings
-            ' keyed by _iModumber. That is why _iModumber is assigned before this line.
+            ' keyed by _iModNumber. That is why _iModNumber is assigned before this line.
             ' It also sets the sizing mode again. Mono sizes displayed cells while it binds the
             ' new columns to the old rows, fails in paint and shows a red cross instead of the grid.
             AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
@@ -80,7 +80,7 @@ Public Class MHGridView
             ' Same key as the one CellClick writes. The default of 0 means nothing is restored.
             ' The lookup uses the first column's header text as the property name, so that header
             ' must match the data column name.
-            Dim iID As Integer = modSys.getRegKey("ID" & FindForm().Name & Name & _iModumber, 0)
+            Dim iID As Integer = modSys.getRegKey("ID" & FindForm().Name & Name & _iModNumber, 0)
             If iID > 0 Then
                 bS.Position = bS.Find(Columns(0).HeaderText, iID)
                 bS.EndEdit()
@@ -195,7 +195,7 @@ Public Class MHGridView
     ''' </summary>
     Private Sub gridMain_CellClick(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles Me.CellClick
         Try
-            modSys.saveRegKey("ID" & FindForm().Name & Name & _iModumber, getID, "")
+            modSys.saveRegKey("ID" & FindForm().Name & Name & _iModNumber, getID, "")
         Catch ex As Exception
             modSys.errLog(ex.ToString)
         End Try
@@ -284,7 +284,7 @@ Public Class MHGridView
             Next
             sp = Mid(sp, 1, Len(sp) - 1)
 
-            modSys.saveRegKey("gr" & _iModumber, sp, "")
+            modSys.saveRegKey("gr" & _iModNumber, sp, "")
         Catch ex As Exception
             modSys.errLog(ex.ToString)
         End Try
@@ -294,7 +294,7 @@ Public Class MHGridView
         On Error Resume Next
         ' If there are more saved widths than columns, the error is ignored by On Error Resume
         ' Next and the remaining widths are not applied.
-        Dim ss As String = modSys.getSRegKey("gr" & _iModumber, "")
+        Dim ss As String = modSys.getSRegKey("gr" & _iModNumber, "")
         If ss.Length > 0 Then
             ' Autosizing is switched off so the stored widths are not recomputed.
             Me.AutoSizeColumnsMode = DataGridViewAutoSizeColumnsMode.None
@@ -317,7 +317,7 @@ Public Class MHGridView
     Public Sub getGridSettings()
         Dim iID As Integer = 0
         Try
-            Dim regSetting = modSys.getSRegKey(Name & _iModumber, "")
+            Dim regSetting = modSys.getSRegKey(Name & _iModNumber, "")
             Dim s = Split(regSetting, ";")
             For i = 0 To UBound(s)
                 Dim t As Object = Nothing

@@ -380,7 +380,7 @@ Public Class MHText
         End If
 
     End Sub
-    ''' %<summary>
+    ''' <summary>
     ''' Gibt den Text zurück oder legt diesen fest
     ''' </summary>
     Public Property Text1() As String
@@ -392,7 +392,7 @@ Public Class MHText
             sText = value
         End Set
     End Property
-    ''' %<summary>
+    ''' <summary>
     ''' Gibt das Datenbankfeld zurück oder legt dieses fest
     ''' </summary>
     Public Property Datenbankfeld() As String

@@ -203,7 +203,7 @@ End Class
 ''' Drop-down editor whose value is a string of letters A to G. Each letter checks the matching
 ''' item, and the result is the checked letters in list order, so "CA" comes back as "AC".
 ''' </summary>
-Public Class CPropertyThree : Inherits UITypeEditor
+Public Class CheckedLettersEditor : Inherits UITypeEditor
 
     Dim edSvc As IWindowsFormsEditorService
     Dim lstConditions As CheckedListBox  ' The control that will
@@ -289,7 +289,7 @@ End Class
 ''' <summary>
 ''' Modal editor for choosing a .txt file. Cancel returns Nothing rather than the incoming value.
 ''' </summary>
-Public Class CPropertyFour : Inherits UITypeEditor
+Public Class TextFileEditor : Inherits UITypeEditor
     Public Overrides Function GetEditStyle(ByVal context As System.ComponentModel.ITypeDescriptorContext) As System.Drawing.Design.UITypeEditorEditStyle
         If Not context Is Nothing AndAlso Not context.Instance Is Nothing Then
             Return UITypeEditorEditStyle.Modal
@@ -504,8 +504,8 @@ Public Class MHDatePicker
 
             contextmenu1.MenuItems.Add(menu1)
             contextmenu1.MenuItems.Add(menu2)
-            AddHandler menu1.Click, AddressOf mnuI1_Click
-            AddHandler menu2.Click, AddressOf mnuI2_Click
+            AddHandler menu1.Click, AddressOf mnuClearDate_Click
+            AddHandler menu2.Click, AddressOf mnuToday_Click
             ' Make the shortcut menu visible. The menu of the last click goes.
             If Me.ContextMenu IsNot Nothing Then Me.ContextMenu.Dispose()
             Me.ContextMenu = contextmenu1
@@ -513,7 +513,7 @@ Public Class MHDatePicker
         MyBase.OnMouseDown(e)
     End Sub
 
-    Private Sub mnuI1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuClearDate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         ' Clear the date.
         mblnSettoNull = True
 
@@ -525,7 +525,7 @@ Public Class MHDatePicker
     End Sub
 
 
-    Private Sub mnuI2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuToday_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         Format = DateTimePickerFormat.Custom
         If IsNothing(Tag) Then
             CustomFormat = "dd.MM.yyyy"

@@ -34,12 +34,12 @@ Public Class clsOnlineUpdate
             _sLink = rowView("link").ToString
             _sWebRevision = rowView("revision").ToString
             ' Compared part by part, so 2.10 is higher than 2.9.
-            Dim iWebVersion As New Version(_sWebRevision)
-            Dim iLocalVersion As Version = My.Application.Info.Version
-            If iWebVersion > iLocalVersion Then
+            Dim webV As New Version(_sWebRevision)
+            Dim appV As Version = My.Application.Info.Version
+            If webV > appV Then
                 bUpdateAvailable = True
             End If
-            If iWebVersion = iLocalVersion Then
+            If webV = appV Then
                 bUpdateAvailable = False
             End If
 

@@ -214,7 +214,7 @@ Public Class frmLogin
         Try
             If MessageBox.Show("Bei alle Datenbankaktionen, darf sich kein weiterer Benutzer in der Datenbank befinden." & vbNewLine & "Ist das der Fall?", sApp, MessageBoxButtons.YesNo, MessageBoxIcon.Information) = System.Windows.Forms.DialogResult.No Then Exit Sub
             Dim s1, sPass As String
-            Dim x As New frmLogin1
+            Dim x As New frmKennwort
             With x
                 .StartPosition = FormStartPosition.CenterParent
                 If .ShowDialog = System.Windows.Forms.DialogResult.OK Then

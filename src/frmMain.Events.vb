@@ -321,7 +321,7 @@ Partial Public Class frmMain
 
 #End Region
 
-#Region "Timer2"
+#Region "Timer1"
 
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick

@@ -94,7 +94,7 @@ Partial Public Class frmMain
 
     Private Sub mnuSys_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuSys.Click
         Try
-            Dim fLogin = New frmLogin1
+            Dim fLogin = New frmKennwort
             With fLogin
                 .StartPosition = FormStartPosition.CenterParent
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then

@@ -134,7 +134,7 @@ Public Class DatabaseTests
                Dim log As New List(Of String)
                Using d As New Dialogs
                    d.Click("Yes")
-                   d.Handle(Of frmLogin1)(Sub(f) f.cOK.PerformClick())
+                   d.Handle(Of frmKennwort)(Sub(f) f.cOK.PerformClick())
                    d.Handle(Of frmDBUpdate)(Sub(f)
                                                 f.cStart.PerformClick()
                                                 log.AddRange(f.ListView1.Items.Cast(Of ListViewItem).Select(Function(i) i.Text))

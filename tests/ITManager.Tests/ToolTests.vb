@@ -277,7 +277,7 @@ Public Class ToolTests
 
     ''' <summary>Menu mnuSys with this system password, then acts in the settings if they open.</summary>
     Private Shared Sub Settings(ByVal main As frmMain, ByVal password As String, ByVal action As Action(Of frmSettings), ByVal d As Dialogs)
-        d.Handle(Of frmLogin1)(Sub(l)
+        d.Handle(Of frmKennwort)(Sub(l)
                                    l.tPass.Text = password
                                    l.cOK.PerformClick()
                                End Sub)

@@ -1,6 +1,6 @@
-Public Class frmLogin1
+Public Class frmKennwort
 
-    Private Sub frmLogin1_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKennwort_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Me.tPass.Select()
     End Sub
 

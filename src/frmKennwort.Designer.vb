@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class frmLogin1
+Partial Class frmKennwort
     Inherits System.Windows.Forms.Form
 
     'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
@@ -19,7 +19,7 @@ Partial Class frmLogin1
     'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmLogin1))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmKennwort))
         Me.GroupBox2 = New System.Windows.Forms.GroupBox()
         Me.tPass = New System.Windows.Forms.TextBox()
         Me.LogoPictureBox = New System.Windows.Forms.PictureBox()
@@ -84,7 +84,7 @@ Partial Class frmLogin1
         Me.cOK.Text = "&OK"
         Me.cOK.UseVisualStyleBackColor = False
         '
-        'frmLogin1
+        'frmKennwort
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
@@ -95,7 +95,7 @@ Partial Class frmLogin1
         Me.Controls.Add(Me.cOK)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedToolWindow
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.Name = "frmLogin1"
+        Me.Name = "frmKennwort"
         Me.Text = "Kennwort erforderlich"
         Me.GroupBox2.ResumeLayout(False)
         Me.GroupBox2.PerformLayout()
