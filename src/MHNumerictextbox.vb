@@ -37,7 +37,7 @@ Partial Class MHNumerictextbox
 
         MyBase.MaxLength = 20
 
-        MyBase.Text = CStr(0)
+        MyBase.Text = "0"
 
     End Sub
 
@@ -74,7 +74,7 @@ Partial Class MHNumerictextbox
         If MyBase.Text.Length > 0 Then
             ' Formats with the current culture. For example, "1234,5" with Kommastellen 2 becomes
             ' "1.234,50" under German settings.
-            Me.Text = CDec(MyBase.Text).ToString("n" & CStr(_intKommastellen))
+            Me.Text = CDec(MyBase.Text).ToString("n" & _intKommastellen)
         End If
 
     End Sub
@@ -84,7 +84,7 @@ Partial Class MHNumerictextbox
         On Error Resume Next
 
         If MyBase.Text.Length > 0 Then
-            Me.Text = CDec(MyBase.Text).ToString("n" & CStr(_intKommastellen))
+            Me.Text = CDec(MyBase.Text).ToString("n" & _intKommastellen)
         End If
 
     End Sub

@@ -87,11 +87,11 @@ Public Class mhSettings
             ' sCheckPasswort are not stored. Any newly added public property is stored
             ' automatically.
             For Each pi In Me.GetType.GetProperties
-                Select Case pi.Name.ToString
+                Select Case pi.Name
                     Case "syspass", "syspass1"
-                        saveData2DB(pi.Name.ToString, encrypt(CStr(pi.GetValue(Me, Nothing))))
+                        saveData2DB(pi.Name, encrypt(CStr(pi.GetValue(Me, Nothing))))
                     Case Else
-                        saveData2DB(pi.Name.ToString, CType(pi.GetValue(Me, Nothing), String))
+                        saveData2DB(pi.Name, CType(pi.GetValue(Me, Nothing), String))
                 End Select
             Next
             ' Reloading makes the in-memory values match the stored, trimmed ones.
@@ -115,7 +115,7 @@ Public Class mhSettings
             Dim sError As String = ""
 
             For Each pi In Me.GetType.GetProperties
-                Select Case pi.Name.ToString
+                Select Case pi.Name
                     Case "syspass"
                         sPass = CType(pi.GetValue(Me, Nothing), String)
                     Case "syspass1"

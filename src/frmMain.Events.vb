@@ -133,7 +133,7 @@ Partial Public Class frmMain
             End Select
 
             'Online-Update beim Start pruefen (frmOnlineUpdate: "Beim jedem Start prüfen")
-            If convert2Bol(CInt(getSRegKey("checkonlineupdate", CStr(1)))) Then
+            If convert2Bol(CInt(getSRegKey("checkonlineupdate", "1"))) Then
                 Dim o As New clsOnlineUpdate
                 If o.checkonlineUpdate() Then
                     Dim frmUpdate As New frmOnlineUpdate

@@ -187,9 +187,9 @@ Partial Public Class frmMain
 
         ' The setting is stored as the text "1" or "0", following the button's checked state.
         If tbShowID.Checked Then
-            saveRegKey("ShowID", CStr(1), "")
+            saveRegKey("ShowID", "1", "")
         Else
-            saveRegKey("ShowID", CStr(0), "")
+            saveRegKey("ShowID", "0", "")
         End If
 
         ' The list is reloaded only after the new value has been written.

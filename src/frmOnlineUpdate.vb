@@ -20,7 +20,7 @@ Public Class frmOnlineUpdate
 
       ' When no value is stored, the default of 1 keeps the start-up check on. A non-numeric value
       ' makes CInt throw, and the rest of Load is skipped.
-      Dim bolOnStart As Boolean = convert2Bol(CInt(getSRegKey("checkonlineupdate", CStr(1))))
+      Dim bolOnStart As Boolean = convert2Bol(CInt(getSRegKey("checkonlineupdate", "1")))
       chkCheckUpdateOnStart.Checked = bolOnStart
 
       Dim o As New clsOnlineUpdate

@@ -109,7 +109,7 @@ Public Class frmPrintAllDoku
                         Dim dts1 As FastReport.Data.TableDataSource = .Report.GetDataSource(tblUsers)
                         Filter = dts1.SelectCommand
                         If iID > 0 Then
-                            Filter = Filter & " where t.ID =  " & CStr(iID)
+                            Filter = Filter & " where t.ID =  " & iID
                         End If
                         dts1.SelectCommand = Filter
                     End With
@@ -118,7 +118,7 @@ Public Class frmPrintAllDoku
                         Dim dts1 As FastReport.Data.TableDataSource = .Report.GetDataSource("SoftwareRevision")
                         Filter = dts1.SelectCommand
                         If iID > 0 Then
-                            Filter = Filter & " where t.ID =  " & CStr(iID)
+                            Filter = Filter & " where t.ID =  " & iID
                         End If
                         dts1.SelectCommand = Filter
                     End With
@@ -127,7 +127,7 @@ Public Class frmPrintAllDoku
                         Dim dts1 As FastReport.Data.TableDataSource = .Report.GetDataSource("Hardware")
                         Filter = dts1.SelectCommand
                         If iID > 0 Then
-                            Filter = Filter & " where t.ID =  " & CStr(iID)
+                            Filter = Filter & " where t.ID =  " & iID
                         End If
                         dts1.SelectCommand = Filter
                     End With
@@ -136,7 +136,7 @@ Public Class frmPrintAllDoku
                         Dim dts1 As FastReport.Data.TableDataSource = .Report.GetDataSource("Kontakte")
                         Filter = dts1.SelectCommand
                         If iID > 0 Then
-                            Filter = Filter & " where ID =  " & CStr(iID)
+                            Filter = Filter & " where ID =  " & iID
                         End If
                         dts1.SelectCommand = Filter
                     End With
@@ -149,7 +149,7 @@ Public Class frmPrintAllDoku
                             Filter = "select * from " & sTable
                         End If
                         If iID > 0 Then
-                            Filter = Filter & " where ID =  " & CStr(iID)
+                            Filter = Filter & " where ID =  " & iID
                         End If
                         dts1.SelectCommand = Filter
                     End With
@@ -162,7 +162,7 @@ Public Class frmPrintAllDoku
                         Filter = Filter & " and fArchiv = 0"
                     End If
                     If iID > 0 Then
-                        Filter = Filter & " and ID =  " & CStr(iID)
+                        Filter = Filter & " and ID =  " & iID
                     End If
                     Filter = Filter & " order by ID desc"
             End Select

@@ -67,7 +67,7 @@ Module modSys
     Public Sub WriteRecentFiles()
         'Pfade der geoeffneten DB in reg schluessel sichern.
         Try
-            Dim f As String = sDatabase.ToString
+            Dim f As String = sDatabase
             If f.Length > 0 Then
                 Dim i As Integer = sArrayFile.IndexOf(f)
                 If i >= 0 Then sArrayFile = sArrayFile.Remove(i, (f.Length + 1))
@@ -240,10 +240,10 @@ Module modSys
         Dim sRet As String = ""
 
         Try
-            Dim chrTab As Byte = CByte(32)
+            Dim chrSpace As Byte = 32
             Dim x As Byte
-            For x = chrTab To CByte(32)
-                sValue = Trim(Replace(sValue, CStr(Chr(x)), ""))
+            For x = chrSpace To 32
+                sValue = Trim(Replace(sValue, Chr(x), ""))
             Next
             sRet = sValue
 
@@ -259,7 +259,7 @@ Module modSys
 
         Try
             If dbVal Is DBNull.Value Then
-                bReturn = CDbl(0)
+                bReturn = 0
             Else
                 bReturn = CDbl(dbVal)
             End If
@@ -422,7 +422,7 @@ Module modSys
         Dim dbReturn As Double
         Try
             If IsDBNull(DBText) Then
-                dbReturn = CDbl(0)
+                dbReturn = 0
                 Return dbReturn
             End If
 
@@ -457,7 +457,7 @@ Module modSys
 
         Try
             If DBText = "" Then
-                dbReturn = CDbl("0")
+                dbReturn = 0
                 Return dbReturn
             End If
 
@@ -476,10 +476,10 @@ Module modSys
         Dim strReturn As String = ""
 
         Try
-            Dim chrTab As Byte = CByte(9)
+            Dim chrTab As Byte = 9
             Dim x As Byte
-            For x = chrTab To CByte(13)
-                sValue = Trim(Replace(sValue, CStr(Chr(x)), " "))
+            For x = chrTab To 13
+                sValue = Trim(Replace(sValue, Chr(x), " "))
             Next
             strReturn = sValue
         Catch ex As Exception
@@ -580,15 +580,15 @@ Module modSys
         Dim strReturn As String = ""
 
         Try
-            sValue = Trim(Replace(sValue, CStr(Chr(34)), "")) '"
-            sValue = Trim(Replace(sValue, CStr(Chr(92)), "")) '\
-            sValue = Trim(Replace(sValue, CStr(Chr(47)), "")) '/
-            sValue = Trim(Replace(sValue, CStr(Chr(58)), "")) ':
-            sValue = Trim(Replace(sValue, CStr(Chr(42)), "")) '*
-            sValue = Trim(Replace(sValue, CStr(Chr(63)), "")) '?
-            sValue = Trim(Replace(sValue, CStr(Chr(60)), "")) '<
-            sValue = Trim(Replace(sValue, CStr(Chr(62)), "")) '>
-            sValue = Trim(Replace(sValue, CStr(Chr(124)), "")) '|
+            sValue = Trim(Replace(sValue, Chr(34), "")) '"
+            sValue = Trim(Replace(sValue, Chr(92), "")) '\
+            sValue = Trim(Replace(sValue, Chr(47), "")) '/
+            sValue = Trim(Replace(sValue, Chr(58), "")) ':
+            sValue = Trim(Replace(sValue, Chr(42), "")) '*
+            sValue = Trim(Replace(sValue, Chr(63), "")) '?
+            sValue = Trim(Replace(sValue, Chr(60), "")) '<
+            sValue = Trim(Replace(sValue, Chr(62), "")) '>
+            sValue = Trim(Replace(sValue, Chr(124), "")) '|
 
             strReturn = sValue
         Catch ex As Exception
