@@ -130,8 +130,7 @@ Public Class MHGridView
     Public Sub rowsDelete()
         If MessageBox.Show("Ausgewählte Zeilen wirklich löschen?", "Löschen", MessageBoxButtons.YesNo, MessageBoxIcon.Warning) = System.Windows.Forms.DialogResult.Yes Then
             For Each r As DataGridViewRow In Me.SelectedRows
-                Dim row As Integer = r.Index
-                Me.bS.RemoveAt(row)
+                Me.bS.RemoveAt(r.Index)
             Next
         End If
     End Sub
@@ -203,7 +202,6 @@ Public Class MHGridView
 
     Private Sub grid_ColumnHeaderMouseClick(sender As Object, e As System.Windows.Forms.DataGridViewCellMouseEventArgs) Handles MyBase.ColumnHeaderMouseClick
         Dim ID As Object
-        Dim iRow As Integer
         Try
             ' While filtering is on, the auto-filter header cells handle clicks, so the custom
             ' sort is skipped.
@@ -215,7 +213,6 @@ Public Class MHGridView
                     ' The first cell's value is kept so the same record is selected again after
                     ' sorting, not the same row position.
                     ID = Me.CurrentRow.Cells(0).Value
-                    iRow = Me.CurrentRow.Index
                     ' Tag keeps the last direction used on this column. It starts unset, which
                     ' compares equal to "", so the first click on a column sorts descending.
                     If Me.Columns(e.ColumnIndex).Tag = "asc" Or Me.Columns(e.ColumnIndex).Tag = "" Then

@@ -46,7 +46,6 @@ Public Class clsDatabase
     Function ExistsColumn(ByVal sTable As String, ByVal sColumn As String) As Integer
         Dim t As DataTable
         Dim sColumnName As String
-        Dim c() As String
         Dim b As Integer
         Dim r As DataRow
         Try
@@ -77,7 +76,7 @@ Public Class clsDatabase
     ''' </summary>
     Function AddColumn(ByVal sTable As String, ByVal sColumn As String, ByVal sTyp As String, ByVal sLen As String, _
                                         ByVal sDBNull As String, ByVal sDefault As String) As Integer
-        Dim a, b As Integer
+        Dim b As Integer
         Dim sql As String = ""
         Dim retval As Object
         Dim cmTable As OleDbCommand

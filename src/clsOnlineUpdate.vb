@@ -19,7 +19,6 @@ Public Class clsOnlineUpdate
             Dim sdsName As String = "updates"
             Dim rowView As DataRowView
             Dim bindingSource As BindingSource
-            Dim sSourceNotUpdated As String = My.Application.Info.AssemblyName
             ds = New DataSet(sdsName)
             Application.DoEvents()
             ds.ReadXml(sSupportLink & "update.xml")

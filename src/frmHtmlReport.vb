@@ -43,16 +43,12 @@ Public Class frmHtmlReport
         'schreibt den Header der Datentabelle in HTML
         Dim sHeader As String = ""
         Dim sReturn As String = ""
-        Dim iCount As Integer
         Try
 
-            Dim sField As String = ""
-            iCount = 0
             ' Same module and fsort order as getSQLFields, so each title sits above its field's
             ' column.
             Dim sSQL As String = "SELECT  fAlias FROM tsFields WHERE fModul = " & iModul & " order by fsort"
             For Each dtRow As DataRow In getDataRowCollection(sSQL, 0, 0)
-                iCount = iCount + 1
                 sHeader = sHeader & "<td><font face=Arial size=2>" & System.Net.WebUtility.HtmlEncode(getDBText(dtRow("fAlias"))) & "</td></font>"
             Next
             sReturn = sHeader
@@ -66,20 +62,17 @@ Public Class frmHtmlReport
     Function writeHtmlTable() As String
         'schreibt die Datenzeilen der Tabelle in HTML
         Dim sReturn As String = ""
-        Dim iZaehler As Integer
         Try
 
             Dim sHTML As String = ""
             Dim sSQL As String = ""
             Dim sValue As String = ""
 
-            iZaehler = 0
             ' getSQLFields runs while this string is built, so cSQLFields is set before the loop
             ' below reads it.
             sSQL = "SELECT ID,  " & getSQLFields() & " FROM " & sTable & " " & sWSQL
             For Each dtRow As DataRow In getDataRowCollection(sSQL, 0, 0)
 
-                iZaehler = iZaehler + 1
                 sHTML = sHTML & "<tr>"
 
                 'Loop durch die Felder

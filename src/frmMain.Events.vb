@@ -210,7 +210,6 @@ Partial Public Class frmMain
             Me.mnuRemote.DropDownItems.Clear()
 
             Dim fName As String = ""
-            Dim color1 As Color
             Dim add As ToolStripItem
             ' Only non-archived remotes are listed, ordered by ID. With no rows, both menus stay
             ' empty.
@@ -226,7 +225,6 @@ Partial Public Class frmMain
             Next
 
             fName = Nothing
-            color1 = Nothing
             add = Nothing
         Catch ex As Exception
             errLog(ex.ToString())

@@ -24,10 +24,8 @@ Partial Public Class frmMain
                     ' A missing end date counts as the empty date (01.01.0001) that the editor stores.
                     Dim testdate As DateTime
                     Date.TryParse(sValue, testdate)
-                    Dim d1 As Date
-                    d1 = testdate.Date
 
-                    If d1 <= Now.Date.AddDays(-1) Then
+                    If testdate.Date <= Now.Date.AddDays(-1) Then
                         If sStatus <> "Erledigt" Then
                             oRow.DefaultCellStyle.ForeColor = Color.Red
                         End If
@@ -61,7 +59,7 @@ Partial Public Class frmMain
             If iModul = 4 Then
                 Dim data As String = e.Data.GetData(DataFormats.UnicodeText).ToString()
 
-                Dim outlookDropData As Hashtable = ParseOutlookDropData(data)
+                ParseOutlookDropData(data)
                 FindOutlookItem()
             End If
         Catch ex As System.Exception
@@ -121,7 +119,6 @@ Partial Public Class frmMain
     Public Function getKatfromTree() As String
         getKatfromTree = ""
         Try
-            Dim cnt As Integer = 0
             Dim i As Integer = 0
 
             For j = 0 To ListView1.Items.Count - 1
@@ -372,7 +369,6 @@ Partial Public Class frmMain
     Public Function getSQL() As String
         getSQL = ""
         Try
-            Dim cnt As Integer = 0
             Dim i As Integer = 0
             Dim sField As String = ""
             Dim sValue As String = ""
@@ -588,7 +584,7 @@ Partial Public Class frmMain
         Try
             ListView1.Items.Clear()
             For Each odr2 As DataRow In getDataRowCollection(sSQL)
-                Dim lItem As ListViewItem = ListView1.Items.Add(odr2(1))
+                ListView1.Items.Add(odr2(1))
             Next
         Catch ex As System.Exception
             errLog(ex.ToString())

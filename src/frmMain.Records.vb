@@ -330,8 +330,7 @@ Partial Public Class frmMain
         Try
             ' the format of the result is important to create a correct filter
             ' Filter format like "(&(objectCategory=person)(objectClass=user)(name=*Joe*))"
-            Dim fmt As String = String.Format("(&(objectCategory={0})(name={1}))", objectCategory, filter)
-            result = fmt
+            result = String.Format("(&(objectCategory={0})(name={1}))", objectCategory, filter)
 
         Catch ex As Exception
             errLog(ex.ToString)
@@ -354,10 +353,8 @@ Partial Public Class frmMain
             ' Paged, so that the server's size limit does not cut the result short.
             domaine.PageSize = 1000
 
-            Dim i As Integer = 0
             Dim rUsers As SearchResultCollection = domaine.FindAll
             For Each rUser As SearchResult In rUsers
-                i = i + 1
                 ' DoEvents keeps the window responsive and lets tsProgress repaint during a long
                 ' directory scan.
                 Application.DoEvents()
@@ -428,7 +425,6 @@ Partial Public Class frmMain
                                                Replace(descr, "'", "''") & "', '" & Replace(telephone, "'", "''") & "') "
 
                     ExecSQL(strsql, "")
-                    i = i + 1
                 End If
                 fullname = ""
                 descr = ""
@@ -455,10 +451,8 @@ Partial Public Class frmMain
             domaine.PropertiesToLoad.Add("name")
             ' Paged, so that the server's size limit does not cut the result short.
             domaine.PageSize = 1000
-            Dim i As Integer = 0
             Dim rC As SearchResultCollection = domaine.FindAll
             For Each rC2 As SearchResult In rC
-                i = i + 1
                 Application.DoEvents()
                 Dim ncomputer As String = ""
                 Dim os As String = ""
@@ -487,7 +481,6 @@ Partial Public Class frmMain
                                            " (fNetbiosname, fOS, fSP ) values ('" & _
                                                Replace(ncomputer, "'", "''") & "', '" & Replace(os, "'", "''") & "', '" & Replace(sp, "'", "''") & "') "
                     ExecSQL(strsql, "")
-                    i = i + 1
 
                 End If
                 os = ""

@@ -197,12 +197,10 @@ Public Class frmSuche
         Try
 
             Dim iDSid As Integer
-            Dim sInf As String
             Dim frm As frmSucheEdit
 
-            ' Read before the category check. On insert the ID and cell text are not used.
+            ' Read before the category check. On insert the ID is not used.
             iDSid = gridSearch.getID
-            sInf = gridSearch.getCelltext(1)
 
             Select Case sKategorie
                 Case "_users", "_lieferant", "_computer", "_software", "_licence"

@@ -132,7 +132,6 @@ Module modData
                 dt.Rows(0).Item("fDate1") = Now
             End If
 
-            Dim icount As Integer = 0
             If PID > 0 Then dr.Item(sPID) = setDBZahl(PID)
             If iID = 0 Then
                 dt.Rows.add(dr)

@@ -38,7 +38,6 @@ Module modIndividualFields
                 ' Sized from count so that indexes 1 to count fit.
                 ReDim l(count)
                 For Each row As DataRow In modData.getDataRowCollection(sSQL, count, 0)
-                    Dim ID As Integer = row("ID")
                     Dim fAlias As String = modSys.getDBText(row("fAlias"))
                     Dim fTyp As String = modSys.getDBText(row("fTyp"))
                     Dim fField As String = modSys.getDBText(row("fField"))

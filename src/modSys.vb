@@ -280,13 +280,11 @@ Module modSys
 
                 For Each ctrl In tb.Controls
                     If ctrl.tag <> "" Then
-                        Dim nCtrl = ctrl
                         If TypeOf (ctrl) Is MHDatePicker Then
-                            sCheck &= nCtrl.value
+                            sCheck &= ctrl.value
                         Else
-                            sCheck &= nCtrl.Text
+                            sCheck &= ctrl.Text
                         End If
-                        nCtrl = Nothing
                     End If
                 Next
             Next
@@ -393,23 +391,19 @@ Module modSys
 
     Public Function getDBText(ByVal DBText As Object) As String
         Dim strRet As String = ""
-        Dim stemp As String = ""
 
         Try
             'wenn DB Feld 0 dann ""
             If IsDBNull(DBText) Then
-                stemp = ""
-                strRet = stemp
                 Return strRet
             End If
 
             If DBText = "01.01.1950" Then
-                stemp = ""
+                strRet = ""
             Else
-                stemp = CStr(DBText)
+                strRet = CStr(DBText)
             End If
 
-            strRet = stemp
         Catch ex As Exception
             errLog(ex.ToString)
 
@@ -854,10 +848,9 @@ Module modSys
 
     Public Sub fillCombo(ByVal Combo As ComboBox, ByVal sField As String, ByVal sTable As String, ByVal sSort As String, ByVal bolDistinct As Boolean)
 
-        Dim strSQL, strDistinct, sReturn As String
+        Dim strSQL, strDistinct As String
         Try
             strDistinct = ""
-            sReturn = ""
 
             If bolDistinct Then strDistinct = " distinct "
 
