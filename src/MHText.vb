@@ -106,8 +106,7 @@ Public Class MHText
             ' The button takes the height the textbox has at construction and is not resized
             ' later.
             .Height = Me.Height
-            ' This matches the default of _ButtonWidth; change both together.
-            .Width = 30
+            .Width = _ButtonWidth
             .Cursor = System.Windows.Forms.Cursors.Default
             ' Anchoring right keeps the button at the right edge when the textbox is resized after
             ' setButtonLocation has placed it.

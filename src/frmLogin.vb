@@ -196,7 +196,7 @@ Public Class frmLogin
         Catch ex As Exception
             lStatus.ForeColor = Color.Red
             lStatus.Text = "Problem beim Verbinden mit der Datenbank..."
-            MsgBox(ex.Message, MsgBoxStyle.Critical, "OBDEZA IT-Manager")
+            MsgBox(ex.Message, MsgBoxStyle.Critical, sApp)
         End Try
     End Sub
 

@@ -295,7 +295,7 @@ Partial Public Class frmMain
         Try
             ' Reads the NetBIOS name of the selected row's ID from tHardware. A failure is shown
             ' together with the Net Send message and is logged.
-            Dim sNet As String = get_RetVal(gridMain.getID(), "tHardware", "fnetbiosname")
+            Dim sNet As String = get_RetVal(gridMain.getID(), tblHardware, "fnetbiosname")
             NetSend(sNet)
         Catch ex As Exception
             MsgBox(ex.Message & vbCrLf & "Fehler bei Net Send!")

@@ -450,11 +450,11 @@ Partial Public Class frmMain
                 Case 3
                     sTable = tblProjects
                 Case 4
-                    sTable = "tTickets"
+                    sTable = tblTickets
                 Case 5
-                    sTable = "tAccess"
+                    sTable = tblAccess
                 Case 6
-                    sTable = "tPass"
+                    sTable = tblPass
                 Case 7
                     sTable = tblUsers
                     showRemoteControl(True)

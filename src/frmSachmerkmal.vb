@@ -123,11 +123,11 @@ Public Class frmSachmerkmal
                 Case 3
                     sTable = tblProjects
                 Case 4
-                    sTable = "tTickets"
+                    sTable = tblTickets
                 Case 5
-                    sTable = "tAccess"
+                    sTable = tblAccess
                 Case 6
-                    sTable = "tPass"
+                    sTable = tblPass
                 Case 7
                     sTable = tblUsers
                 Case 8

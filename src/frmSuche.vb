@@ -158,13 +158,12 @@ Public Class frmSuche
                 Select Case sKategorie
                     Case "_users", "_lieferant", "_computer", "_software", "_licence"
 
-                        MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", 48)
+                        MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", MsgBoxStyle.Exclamation)
                         Exit Sub
 
                     Case Else
 
-                        ' 48 + 4 is an exclamation icon with Yes/No buttons.
-                        If MsgBox("Markierte Stammdaten endgültig löschen?", 48 + 4) = vbYes Then
+                        If MsgBox("Markierte Stammdaten endgültig löschen?", MsgBoxStyle.Exclamation Or MsgBoxStyle.YesNo) = vbYes Then
 
                             ' Deletes every selected row, then reloads the list once after all
                             ' deletes.
@@ -205,7 +204,7 @@ Public Class frmSuche
             Select Case sKategorie
                 Case "_users", "_lieferant", "_computer", "_software", "_licence"
 
-                    MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", 48)
+                    MsgBox("Dieser Eintrag kann hier nicht bearbeitet werden!" & vbNewLine & "Bitte wechseln Sie in die Stammdatenverwaltung.", MsgBoxStyle.Exclamation)
                     Exit Sub
 
                 Case Else
@@ -262,7 +261,7 @@ Public Class frmSuche
                 ' Only users are blocked here. Suppliers, hardware and software reach EditDS, which
                 ' rejects them with its own message.
                 Case "_users"
-                    MsgBox("Neue Einträge können nicht angelegt werden!", 48)
+                    MsgBox("Neue Einträge können nicht angelegt werden!", MsgBoxStyle.Exclamation)
                     Exit Sub
                 Case Else
                     Call EditDS(0)

@@ -105,11 +105,11 @@ Module modSys
             Case 3
                 sRetVal = tblProjects
             Case 4
-                sRetVal = "tTickets"
+                sRetVal = tblTickets
             Case 5
-                sRetVal = "tAccess"
+                sRetVal = tblAccess
             Case 6
-                sRetVal = "tPass"
+                sRetVal = tblPass
             Case 7
                 sRetVal = tblUsers
             Case 8
