@@ -46,7 +46,7 @@ Partial Public Class frmMain
 
                         ' Column 0 of the grid must hold the record ID.
                         id = gridMain.SelectedRows.Item(i).Cells(0).Value
-                        ModData.ExecSQL("delete from " & sTable & " where id = " & id & " ", "")
+                        modData.execSQL("delete from " & sTable & " where id = " & id & " ", "")
 
                         dir = ""
                         ' The document folder depends on the module: 0 Hardware, 1 Software with
@@ -66,10 +66,10 @@ Partial Public Class frmMain
                                 ' Revisions belong to the software record through fPID. Each
                                 ' revision has its own folder named by its revision ID, so those
                                 ' folders are removed one by one before the software folder.
-                                If ModData.getDSSQL("select count(*) from " & tblRevision & _
+                                If modData.getDSSQL("select count(*) from " & tblRevision & _
                                     " where fPID = " & id & " ", 0) > 0 Then
                                     Dim scmd As String = "select ID from " & tblRevision & " where fPID = " & id & ""
-                                    For Each objRowView As DataRow In ModData.getDataRowCollection(scmd, 0, 0)
+                                    For Each objRowView As DataRow In modData.getDataRowCollection(scmd, 0, 0)
                                         j = objRowView.Item(0)
                                         dir = mhs.DocPath & "\Revisionen\" & j
                                         Answer = System.IO.Directory.Exists(dir)
@@ -81,7 +81,7 @@ Partial Public Class frmMain
                                 End If
                                 ' Revision rows are deleted only after their folders, because the
                                 ' folder names are read from these rows.
-                                ModData.ExecSQL("delete from " & tblRevision & " where fPID = " & id & " ", "")
+                                modData.execSQL("delete from " & tblRevision & " where fPID = " & id & " ", "")
 
                                 dir = mhs.DocPath & "\Software\" & id
                                 Answer = System.IO.Directory.Exists(dir)
@@ -124,7 +124,7 @@ Partial Public Class frmMain
                                 End If
                         End Select
                     Next
-                    LoadList()
+                    loadList()
                 End If
 
             End If
@@ -156,9 +156,9 @@ Partial Public Class frmMain
                     For i = 0 To gridMain.SelectedRows.Count - 1
                         id = gridMain.SelectedRows.Item(i).Cells(0).Value
 
-                        ModData.ExecSQL("update  " & sTable & " set fArchiv = " & iArt & " where id = " & id & " ", "")
+                        modData.execSQL("update  " & sTable & " set fArchiv = " & iArt & " where id = " & id & " ", "")
                     Next
-                    LoadList()
+                    loadList()
                 End If
             End If
         Catch ex As Exception
@@ -251,7 +251,7 @@ Partial Public Class frmMain
             ' list are rebuilt.
             iModul = 10
             FillSearchGrid()
-            LoadList()
+            loadList()
         Catch ex As Exception
             errLog(ex.ToString)
         End Try
@@ -424,7 +424,7 @@ Partial Public Class frmMain
                                                Replace(ntusername, "'", "''") & "', '" & Replace(fullname, "'", "''") & "', '" & Replace(department, "'", "''") & "' , '" & _
                                                Replace(descr, "'", "''") & "', '" & Replace(telephone, "'", "''") & "') "
 
-                    ExecSQL(strsql, "")
+                    execSQL(strsql, "")
                 End If
                 fullname = ""
                 descr = ""
@@ -480,7 +480,7 @@ Partial Public Class frmMain
                     Dim strsql As String = "insert into " & tblHardware & _
                                            " (fNetbiosname, fOS, fSP ) values ('" & _
                                                Replace(ncomputer, "'", "''") & "', '" & Replace(os, "'", "''") & "', '" & Replace(sp, "'", "''") & "') "
-                    ExecSQL(strsql, "")
+                    execSQL(strsql, "")
 
                 End If
                 os = ""
@@ -508,7 +508,7 @@ Partial Public Class frmMain
         Dim docID As Integer
         Dim RetVal As Boolean
         Try
-            docID = ModData.getDSSQL("select ID from " & tblUsers & _
+            docID = modData.getDSSQL("select ID from " & tblUsers & _
                                      "   where  fNtuser = '" & Replace(sUser, "'", "''") & "' ", 0)
             If docID > 0 Then
                 RetVal = True
@@ -529,7 +529,7 @@ Partial Public Class frmMain
         Dim docID As Integer
         Dim RetVal As Boolean
         Try
-            docID = ModData.getDSSQL("select ID from " & tblHardware & _
+            docID = modData.getDSSQL("select ID from " & tblHardware & _
                                      "   where  fNetbiosname = '" & Replace(sComputer, "'", "''") & "' ", 0)
             If docID > 0 Then
                 RetVal = True
