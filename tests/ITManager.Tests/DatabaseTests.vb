@@ -108,7 +108,7 @@ Public Class DatabaseTests
            End Sub)
     End Sub
 
-    ' Rule: versions are compared part by part, so a database with a two-digit part where the
+    ' Versions are compared part by part, so a database with a two-digit part where the
     ' program has one digit is newer: the program is outdated, and no update is offered.
     <Fact>
     Public Sub NewerDatabaseReportsTheProgramOutdated()
@@ -166,7 +166,7 @@ Public Class DatabaseTests
            End Sub)
     End Sub
 
-    ' Job: custom fields through frmSachmerkmal and frmSachmerkmalDetail.
+    ' Custom fields through frmSachmerkmal and frmSachmerkmalDetail.
     <Fact>
     Public Sub CustomFieldsOfEveryTypeAreAddedRenamedMovedAndDeleted()
         Ui(Sub()

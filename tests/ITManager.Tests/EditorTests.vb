@@ -47,7 +47,7 @@ Public Class EditorTests
         Return get_RetVal(id, table, column)
     End Function
 
-    ' Jobs: new, edit, copy and save in every module, with a custom field on tpIndividual; closing
+    ' New, edit, copy and save in every module, with a custom field on tpIndividual; closing
     ' with changes asks, and Yes saves.
     <Theory>
     <InlineData(0, "tbHardware", "frmHardware", "tNetbiosname", "fNetbiosname", "Hardware")>
@@ -117,7 +117,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Job: the save question on closing; Cancel keeps the editor open, No closes without saving.
+    ' The save question on closing; Cancel keeps the editor open, No closes without saving.
     <Fact>
     Public Sub SaveQuestionCancelKeepsTheEditorAndNoDiscards()
         Ui(Sub()
@@ -135,7 +135,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Job: software of a hardware; assigning and removing keeps the free licences right; the
+    ' Software of a hardware; assigning and removing keeps the free licences right; the
     ' hardware's tickets are those of its host name.
     <Fact>
     Public Sub HardwareSoftwareAssignmentKeepsFreeLicences()
@@ -166,7 +166,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Job: versions of a software: added, changed and deleted with their document folder; the
+    ' Versions of a software: added, changed and deleted with their document folder; the
     ' software's tickets are those of its product name.
     <Fact>
     Public Sub SoftwareVersionsAreAddedChangedAndDeleted()
@@ -207,7 +207,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Job: a date is entered in the editor as a user does it: a click on the arrow opens the
+    ' A date is entered in the editor as a user does it: a click on the arrow opens the
     ' calendar, a click on the day and an arrow key change it; it is saved and shown on reopening.
     ' The field's own handlers hear of the new date.
     <Fact>
@@ -240,7 +240,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Rule (Mono): a date field is redrawn whole when it hides or shows its date: Del clears it,
+    ' Under Mono, a date field is redrawn whole when it hides or shows its date: Del clears it,
     ' "Datum Heute" fills the empty field.
     <Fact>
     Public Sub TicketDateFieldIsRedrawnWhenClearedOrSetToToday()
@@ -265,7 +265,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Rule: the licence count of a software keeps what is typed: a digit typed after a space goes
+    ' The licence count of a software keeps what is typed: a digit typed after a space goes
     ' where it was typed, text that is no number is not turned into 0, and the field's key presses
     ' reach the form's handlers.
     <Fact>
@@ -294,7 +294,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Rule: an editor opens again at the size it was closed with.
+    ' An editor opens again at the size it was closed with.
     <Fact>
     Public Sub EditorOpensAtItsSavedSize()
         Ui(Sub()
@@ -312,7 +312,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Job: a security record keeps its password only encrypted and shows it decrypted.
+    ' A security record keeps its password only encrypted and shows it decrypted.
     <Fact>
     Public Sub PasswordIsStoredEncryptedAndShownDecrypted()
         Ui(Sub()
@@ -334,7 +334,7 @@ Public Class EditorTests
            End Sub)
     End Sub
 
-    ' Rule: tpIndividual shows every custom field of the editor's module, also more of them than
+    ' tpIndividual shows every custom field of the editor's module, also more of them than
     ' module 0 has rows in tsFields (seven in the template).
     <Fact>
     Public Sub EditorShowsAllCustomFieldsOfItsModule()

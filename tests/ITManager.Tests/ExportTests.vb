@@ -24,7 +24,7 @@ Public Class ExportTests
         Return IO.File.ReadAllLines(file)
     End Function
 
-    ' Job: the export of the main list, under its column titles.
+    ' The export of the main list, under its column titles.
     <Fact>
     Public Sub MainListGoesToExcel()
         Ui(Sub()
@@ -39,7 +39,7 @@ Public Class ExportTests
            End Sub)
     End Sub
 
-    ' Job: the export of the SQL window's grid (a query of today's changes).
+    ' The export of the SQL window's grid (a query of today's changes).
     <Fact>
     Public Sub SqlWindowGoesToExcel()
         Ui(Sub()
@@ -55,7 +55,7 @@ Public Class ExportTests
            End Sub)
     End Sub
 
-    ' Job: the export of the daily log.
+    ' The export of the daily log.
     <Fact>
     Public Sub DailyLogGoesToExcel()
         Ui(Sub()

@@ -31,7 +31,7 @@ Public Class ListTests
         main.tbSearch.PerformClick()
     End Sub
 
-    ' Job: each module's list, with the count of its (not archived) records in the title.
+    ' Each module's list, with the count of its (not archived) records in the title.
     <Theory>
     <InlineData("tbHardware", "tHardware", "Hardware")>
     <InlineData("tbSoftware", "tSoftware", "Software")>
@@ -56,7 +56,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the search grid; a text row filters by "like", the ID row by number, clearing shows all.
+    ' The search grid; a text row filters by "like", the ID row by number, clearing shows all.
     <Fact>
     Public Sub SearchGridFiltersTheList()
         Ui(Sub()
@@ -75,7 +75,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the category filter; the checked categories of the list view limit the list.
+    ' The category filter; the checked categories of the list view limit the list.
     <Fact>
     Public Sub CheckedCategoriesFilterTheList()
         Ui(Sub()
@@ -91,7 +91,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the archive filter Nein / Ja / Alle.
+    ' The archive filter Nein / Ja / Alle.
     <Fact>
     Public Sub ArchiveFilterShowsCurrentArchivedOrAll()
         Ui(Sub()
@@ -107,7 +107,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the ID column toggle.
+    ' The ID column toggle.
     <Fact>
     Public Sub IdColumnToggles()
         Ui(Sub()
@@ -121,7 +121,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Rule: without the filter the list has plain headers with their titles again, and a header
+    ' Without the filter the list has plain headers with their titles again, and a header
     ' click sorts by them; rows removed from the list come back with dscancel.
     <Fact>
     Public Sub FilterOffKeepsTheHeadersAndCancelBringsRowsBack()
@@ -150,7 +150,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the memo preview follows the selected record.
+    ' The memo preview follows the selected record.
     <Fact>
     Public Sub MemoPreviewShowsTheSelectedRecordsMemo()
         Ui(Sub()
@@ -163,7 +163,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: the preview is hidden and shown again with the toolbar button below the list, which
+    ' The preview is hidden and shown again with the toolbar button below the list, which
     ' stays inside the window.
     <Fact>
     Public Sub PreviewIsHiddenAndShownAgain()
@@ -180,7 +180,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: delete; the record goes together with its document folder, a software also with its
+    ' Delete; the record goes together with its document folder, a software also with its
     ' versions and their folders.
     <Theory>
     <InlineData("tbHardware", "tHardware", "Hardware")>
@@ -218,7 +218,7 @@ Public Class ListTests
            End Sub)
     End Sub
 
-    ' Job: archive a record, and take it out of the archive again under the filter "Ja".
+    ' Archive a record, and take it out of the archive again under the filter "Ja".
     <Fact>
     Public Sub ArchiveAndBack()
         Ui(Sub()

@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs that end or restart the program run it as a process of its own under the test's display,
+''' Steps that end or restart the program start it as a process of its own under the test's display,
 ''' driven with xdotool as a user drives it.
 ''' </summary>
 Public Class ProcessTests
@@ -42,7 +42,7 @@ Public Class ProcessTests
         Process.Start("pkill", "-f " & Path.Combine(home, "app")).WaitForExit()
     End Sub
 
-    ' Job: a new database (cAddDatabase) writes the embedded template to a chosen file, and the
+    ' A new database (cAddDatabase) writes the embedded template to a chosen file, and the
     ' program starts again on it.
     <Fact>
     Public Sub NewDatabaseIsWrittenFromTheTemplateAndOpened()
@@ -76,7 +76,7 @@ Public Class ProcessTests
         Assert.Equal("LOCKED", Decrypt(getStammInfo("Company")))
     End Sub
 
-    ' Job: the start shows the login; Beenden ends the program.
+    ' The start shows the login; Beenden ends the program.
     <Fact>
     Public Sub CancelAtLoginEndsTheProgram()
         Dim home As String = Path.Combine(Path.GetTempPath, "itm-" & Guid.NewGuid.ToString("N"))

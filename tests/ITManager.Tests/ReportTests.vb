@@ -55,7 +55,7 @@ Public Class ReportTests
         Return folder
     End Function
 
-    ' Job: PDF documentation of each checked module into the chosen folder, with the documents
+    ' PDF documentation of each checked module into the chosen folder, with the documents
     ' under files\; the folder is remembered for the next run.
     <Fact>
     Public Sub PdfDocumentationOfEveryModuleGoesIntoTheChosenFolder()
@@ -94,7 +94,7 @@ Public Class ReportTests
            End Sub)
     End Sub
 
-    ' Job: with a password the PDFs open only with it; the box is cleared after the run. (The
+    ' With a password the PDFs open only with it; the box is cleared after the run. (The
     ' security records here as a list.)
     <Fact>
     Public Sub PasswordProtectsThePdfs()
@@ -111,7 +111,7 @@ Public Class ReportTests
            End Sub)
     End Sub
 
-    ' Job: the print of one record from its editor: a preview window with that record alone
+    ' The print of one record from its editor: a preview window with that record alone
     ' (passwords decrypted; software with its versions).
     <Theory>
     <InlineData("tbPass", "insert into tPass (fSubject, fPass) values ('{0}', '')", "Sicherheit", "Betreff")>
@@ -148,7 +148,7 @@ Public Class ReportTests
            End Sub)
     End Sub
 
-    ' Job: print and preview of the current list: the list's records (here without the archived
+    ' Print and preview of the current list: the list's records (here without the archived
     ' one) under the module's field titles.
     <Theory>
     <InlineData("mnuPrint")>

@@ -2,7 +2,7 @@ Imports System.Net
 Imports System.Threading
 
 ''' <summary>
-''' The jobs that reach outside services, against the stand-ins that stubs/start-services.sh starts
+''' The features that reach outside services, against the stand-ins that stubs/start-services.sh starts
 ''' (slapd as the directory, stubs/net on the PATH) and the Outlook stand-in.
 ''' </summary>
 Public Class ServiceTests
@@ -74,7 +74,7 @@ Public Class ServiceTests
         Return CInt(modData.getDSSQL(sql, 0))
     End Function
 
-    ' Job: directory import of users (module Anwender) and of computers; a second import adds none twice.
+    ' Directory import of users (module Anwender) and of computers; a second import adds none twice.
     <Fact>
     Public Sub DirectoryImportAddsUsersAndComputersOnce()
         Ui(Sub()
@@ -101,7 +101,7 @@ Public Class ServiceTests
            End Sub)
     End Sub
 
-    ' Job: online update check (Hilfe menu): a higher revision in update.xml is offered with its
+    ' Online update check (Hilfe menu): a higher revision in update.xml is offered with its
     ' link (also one with fewer parts), the same one is reported current, and a site that does not
     ' answer is warned about.
     <Fact>
@@ -122,7 +122,7 @@ Public Class ServiceTests
            End Sub)
     End Sub
 
-    ' Job: the update check at the start while frmOnlineUpdate's checkbox is on: the update
+    ' The update check at the start while frmOnlineUpdate's checkbox is on: the update
     ' window opens for a newer version only.
     <Fact>
     Public Sub StartOpensTheUpdateWindowForANewerVersionWhenChecked()
@@ -174,7 +174,7 @@ Public Class ServiceTests
            End Sub)
     End Sub
 
-    ' Job: net send a message to the computer selected in the hardware list (context menu).
+    ' Net send a message to the computer selected in the hardware list (context menu).
     <Fact>
     Public Sub NetSendSendsTheTextToTheSelectedComputer()
         Ui(Sub()
@@ -203,7 +203,7 @@ Public Class ServiceTests
            End Sub)
     End Sub
 
-    ' Job: a mail dragged from Outlook onto the ticket list becomes a ticket; the mail is saved in
+    ' A mail dragged from Outlook onto the ticket list becomes a ticket; the mail is saved in
     ' the ticket's document folder.
     <Fact>
     Public Sub MailDroppedOnTheTicketListBecomesATicket()

@@ -1,6 +1,6 @@
 Public Class StartTests
 
-    ' Job: start and log in. A new database from the template is locked; the demo activation
+    ' Start and log in. A new database from the template is locked; the demo activation
     ' lets the login in and the main window opens on the last module.
     <Fact>
     Public Sub MainWindowOpensAfterLoginOnTheLastModule()
@@ -22,7 +22,7 @@ Public Class StartTests
            End Sub)
     End Sub
 
-    ' Rule: a read-only field, such as the database path at the login, keeps its text: F1 adds no
+    ' A read-only field, such as the database path at the login, keeps its text: F1 adds no
     ' stamp, Delete takes nothing away, its own menu opens on a right click and offers no clearing.
     ' Key presses and clicks still reach the handlers of the form, and a file field offers Paste
     ' again once it may be edited.
@@ -68,7 +68,7 @@ Public Class StartTests
            End Sub)
     End Sub
 
-    ' Rule: Beenden lists the opened database once, first, in recent.txt.
+    ' Beenden lists the opened database once, first, in recent.txt.
     <Fact>
     Public Sub BeendenListsTheDatabaseInRecentFiles()
         Ui(Sub()

@@ -23,7 +23,7 @@ Public Class ToolTests
         menu.PerformClick()
     End Sub
 
-    ' Job: master data. An entry of a category is added, edited and deleted in the list that the
+    ' Master data. An entry of a category is added, edited and deleted in the list that the
     ' Stammdaten menu opens; that list only edits, Übernehmen does not close it.
     <Fact>
     Public Sub MasterDataEntryIsAddedEditedAndDeleted()
@@ -70,7 +70,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the default lists of operating systems and device types; a default value that is
+    ' The default lists of operating systems and device types; a default value that is
     ' deleted comes back when the list loads again (frmSuche.SetDefaultValues).
     <Fact>
     Public Sub DefaultOsAndDeviceListsKeepTheirValues()
@@ -98,7 +98,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: choosing a master data entry into an editor's field (set_stammtext through frmSuche).
+    ' Choosing a master data entry into an editor's field (set_stammtext through frmSuche).
     <Fact>
     Public Sub ChosenEntryFillsTheEditorField()
         Ui(Sub()
@@ -133,7 +133,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the computer and software choosers of a ticket list hardware and software; adding,
+    ' The computer and software choosers of a ticket list hardware and software; adding,
     ' editing and deleting there is refused and leaves the master data alone.
     <Fact>
     Public Sub HardwareAndSoftwareChoosersRefuseToEdit()
@@ -167,7 +167,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the SQL window runs a query limited to today's changes and lists yesterday's tickets.
+    ' The SQL window runs a query limited to today's changes and lists yesterday's tickets.
     <Fact>
     Public Sub SqlWindowShowsTodaysChangesAndYesterdaysTickets()
         Ui(Sub()
@@ -192,7 +192,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Rule: the SQL window runs single queries only, and keeps the query's own condition and order
+    ' The SQL window runs single queries only, and keeps the query's own condition and order
     ' beside today's limit; a query that fails is reported, also as the window's first.
     <Fact>
     Public Sub SqlWindowRunsOnlyQueriesWithTheirOwnClauses()
@@ -223,7 +223,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the daily log lists tickets and documentation changed between two dates, each alone
+    ' The daily log lists tickets and documentation changed between two dates, each alone
     ' and together, and copies the detailed list to the clipboard.
     <Fact>
     Public Sub DailyLogListsChangesBetweenTwoDatesAndCopiesThem()
@@ -285,7 +285,7 @@ Public Class ToolTests
         main.mnuSys.PerformClick()
     End Sub
 
-    ' Job: settings. A short or a mismatched system password is refused and nothing is saved;
+    ' Settings. A short or a mismatched system password is refused and nothing is saved;
     ' then the document path and the password are saved, and the next login needs the password.
     <Fact>
     Public Sub SettingsSaveDocumentPathAndSystemPassword()
@@ -339,7 +339,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: settings are refused with a wrong system password.
+    ' Settings are refused with a wrong system password.
     <Fact>
     Public Sub WrongSystemPasswordKeepsTheSettingsClosed()
         Ui(Sub()
@@ -373,7 +373,7 @@ Public Class ToolTests
         Return text
     End Function
 
-    ' Job: remote tools. The parameters are entered in frmRemote (module 10); the remote menus
+    ' Remote tools. The parameters are entered in frmRemote (module 10); the remote menus
     ' start the tool with $computer and $ipadress of the selected hardware, $username of the
     ' selected user.
     <Fact>
@@ -416,7 +416,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the save question of the remote parameters: an untouched new or opened record closes
+    ' The save question of the remote parameters: an untouched new or opened record closes
     ' without it, a changed one asks.
     <Fact>
     Public Sub RemoteParametersAskToSaveOnlyWhenChanged()
@@ -444,7 +444,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Rule: after a save, the remote parameters ask again on closing once they are changed; a save
+    ' After a save, the remote parameters ask again on closing once they are changed; a save
     ' that the database refuses is reported, and closing then asks too.
     <Fact>
     Public Sub RemoteParametersAskAfterASaveAndWhenNotStored()
@@ -479,7 +479,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the about window, from the Help menu and from the version in the status bar.
+    ' The about window, from the Help menu and from the version in the status bar.
     <Fact>
     Public Sub AboutWindowOpensFromMenuAndStatusBar()
         Ui(Sub()
@@ -495,7 +495,7 @@ Public Class ToolTests
            End Sub)
     End Sub
 
-    ' Job: the debug window. ITManager.exe started with the argument "debug" shows it beside the
+    ' The debug window. ITManager.exe started with the argument "debug" shows it beside the
     ' login (seen with xdotool on the display), a start without it does not; it shows what errLog
     ' collects.
     <Fact>
