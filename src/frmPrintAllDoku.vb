@@ -7,8 +7,7 @@ Public Class frmPrintAllDoku
         posForm(Me, 0)
     End Sub
     Private Sub frmPrintAllDoku_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' FormWindowState values 0 to 2 fit the Byte that posFormSave takes.
-        posFormSave(Me, CByte(Me.WindowState))
+        posFormSave(Me, Me.WindowState)
     End Sub
     Private Sub cOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cOK.Click
         printallPDF()

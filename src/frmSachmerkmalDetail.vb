@@ -7,8 +7,7 @@ Public Class frmSachmerkmalDetail
     End Sub
 
     Private Sub Form_Closing(sender As Object, e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
-        ' FormWindowState values run from 0 to 2, so the cast to Byte cannot overflow.
-        posFormSave(Me, CByte(Me.WindowState))
+        posFormSave(Me, Me.WindowState)
     End Sub
 
     ''' <summary>

@@ -18,7 +18,7 @@ Public Class frmSuche
 
     Private Sub frmSuche_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' WindowState is stored as a byte: Normal 0, Minimized 1, Maximized 2.
-        Call posFormSave(Me, CByte(Me.WindowState))
+        Call posFormSave(Me, Me.WindowState)
     End Sub
 
     Private Sub FormKeyDown(ByVal sender As Object, ByVal e As KeyEventArgs) Handles Me.KeyDown

@@ -13,7 +13,7 @@ Public Class frmSucheEdit
     Private Sub frmAbteilung_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
         Try
             ' Failures are only logged here, not shown, so closing goes on without a message.
-            Call posFormSave(Me, CByte(Me.WindowState))
+            Call posFormSave(Me, Me.WindowState)
         Catch
             errLog(Err.Description)
         End Try
